@@ -442,7 +442,7 @@ Partial Public Class frmMain
     Public Sub radDrpPrvEmitter_CheckedChanged() Handles radDrpPrvEmitter.CheckedChanged
         ' This is assigned before the Checked test, so it is filled whenever this button's
         ' state changes, in either direction.
-        strProjectsLevelPath = strExecutablePath + "\projects"
+        strProjectsLevelPath = strExecutablePath + "\Projects"
 
         If radDrpPrvEmitter.Checked Then
             ' SET THE CURRENT DIRECTORY TO THE EXECUTABLE PATH

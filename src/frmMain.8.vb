@@ -23,9 +23,7 @@ Partial Public Class frmMain
     '
     '*********************************************************************************************************
 
-    Dim strCurrentTxtBoxVal_hi, strCurrentTxtBoxVal_W, strCurrentTxtBoxVal_Ll, strCurrentTxtBoxVal_Ld,
-            strCurrentTxtBoxVal_Sl, strCurrentTxtBoxVal_Sa, strCurrentTxtBoxVal_St, strCurrentTxtBoxVal_Dl,
-            strCurrentTxtBoxVal_Ec, strCurrentTxtBoxVal_Ns, strCurrentTxtBoxVal_L, strCurrentTxtBoxVal_N As String
+    Dim strCurrentTxtBoxVal_hi As String
 
 
 #Region "hi, W, Ll, Ld, Sl, Sa, St, Dl, Ec, Ns, L, N"
@@ -49,20 +47,20 @@ Partial Public Class frmMain
             End If
 
             ' The trailing point goes first, so "12." becomes "12" before the leading checks run.
-            If txtPrvMaxInletPres.Text.Item(txtPrvMaxInletPres.Text.Length - 1) = "." Then ' e.g. user input W = "123."
+            If txtPrvMaxInletPres.Text(txtPrvMaxInletPres.Text.Length - 1) = "." Then ' e.g. user input W = "123."
                 txtPrvMaxInletPres.Text = txtPrvMaxInletPres.Text.Remove(txtPrvMaxInletPres.Text.Length - 1, 1) 'Remove last character
             End If
 
             ' Only one character is removed, so ".123" becomes "123" and "..5" becomes ".5".
-            If txtPrvMaxInletPres.Text.Item(0) = "." Then ' e.g.  user input w = ".123"
+            If txtPrvMaxInletPres.Text(0) = "." Then ' e.g.  user input w = ".123"
                 txtPrvMaxInletPres.Text = txtPrvMaxInletPres.Text.Remove(0, 1)
             End If
 
             ' The length test keeps a lone zero, so "000" ends as "0" and "0070" ends as "70".
-            While txtPrvMaxInletPres.Text.Item(0) = "0" AndAlso txtPrvMaxInletPres.Text.Length > 1 'remove all leading zero
+            While txtPrvMaxInletPres.Text(0) = "0" AndAlso txtPrvMaxInletPres.Text.Length > 1 'remove all leading zero
                 ' Exiting keeps the zero in front of a decimal point, so "00.5" stops at "0.5"
                 ' instead of becoming ".5".
-                If txtPrvMaxInletPres.Text.Item(1) = "." Then Exit While 'Need this to avoid infinite loop.
+                If txtPrvMaxInletPres.Text(1) = "." Then Exit While 'Need this to avoid infinite loop.
                 txtPrvMaxInletPres.Text = txtPrvMaxInletPres.Text.Remove(0, 1) 'Remove first character
             End While
 
@@ -111,16 +109,16 @@ Partial Public Class frmMain
                 Exit Sub
             End If
 
-            If txtWatTemp.Text.Item(txtWatTemp.Text.Length - 1) = "." Then ' e.g. user input W = "123."
+            If txtWatTemp.Text(txtWatTemp.Text.Length - 1) = "." Then ' e.g. user input W = "123."
                 txtWatTemp.Text = txtWatTemp.Text.Remove(txtWatTemp.Text.Length - 1, 1) 'Remove last character
             End If
 
-            If txtWatTemp.Text.Item(0) = "." Then ' e.g.  user input w = ".123"
+            If txtWatTemp.Text(0) = "." Then ' e.g.  user input w = ".123"
                 txtWatTemp.Text = txtWatTemp.Text.Remove(0, 1)
             End If
 
-            While txtWatTemp.Text.Item(0) = "0" AndAlso txtWatTemp.Text.Length > 1 'remove all leading zero
-                If txtWatTemp.Text.Item(1) = "." Then Exit While 'Need this to avoid infinite loop.
+            While txtWatTemp.Text(0) = "0" AndAlso txtWatTemp.Text.Length > 1 'remove all leading zero
+                If txtWatTemp.Text(1) = "." Then Exit While 'Need this to avoid infinite loop.
                 txtWatTemp.Text = txtWatTemp.Text.Remove(0, 1) 'Remove first character
             End While
 
@@ -157,16 +155,16 @@ Partial Public Class frmMain
                 Exit Sub
             End If
 
-            If txtLateralLength.Text.Item(txtLateralLength.Text.Length - 1) = "." Then ' e.g. user input W = "123."
+            If txtLateralLength.Text(txtLateralLength.Text.Length - 1) = "." Then ' e.g. user input W = "123."
                 txtLateralLength.Text = txtLateralLength.Text.Remove(txtLateralLength.Text.Length - 1, 1) 'Remove last character
             End If
 
-            If txtLateralLength.Text.Item(0) = "." Then ' e.g.  user input w = ".123"
+            If txtLateralLength.Text(0) = "." Then ' e.g.  user input w = ".123"
                 txtLateralLength.Text = txtLateralLength.Text.Remove(0, 1)
             End If
 
-            While txtLateralLength.Text.Item(0) = "0" AndAlso txtLateralLength.Text.Length > 1 'remove all leading zero
-                If txtLateralLength.Text.Item(1) = "." Then Exit While 'Need this to avoid infinite loop.
+            While txtLateralLength.Text(0) = "0" AndAlso txtLateralLength.Text.Length > 1 'remove all leading zero
+                If txtLateralLength.Text(1) = "." Then Exit While 'Need this to avoid infinite loop.
                 txtLateralLength.Text = txtLateralLength.Text.Remove(0, 1) 'Remove first character
             End While
 
@@ -203,16 +201,16 @@ Partial Public Class frmMain
                 Exit Sub
             End If
 
-            If txtLateralDiameter.Text.Item(txtLateralDiameter.Text.Length - 1) = "." Then ' e.g. user input W = "123."
+            If txtLateralDiameter.Text(txtLateralDiameter.Text.Length - 1) = "." Then ' e.g. user input W = "123."
                 txtLateralDiameter.Text = txtLateralDiameter.Text.Remove(txtLateralDiameter.Text.Length - 1, 1) 'Remove last character
             End If
 
-            If txtLateralDiameter.Text.Item(0) = "." Then ' e.g.  user input w = ".123"
+            If txtLateralDiameter.Text(0) = "." Then ' e.g.  user input w = ".123"
                 txtLateralDiameter.Text = txtLateralDiameter.Text.Remove(0, 1)
             End If
 
-            While txtLateralDiameter.Text.Item(0) = "0" AndAlso txtLateralDiameter.Text.Length > 1 'remove all leading zero
-                If txtLateralDiameter.Text.Item(1) = "." Then Exit While 'Need this to avoid infinite loop.
+            While txtLateralDiameter.Text(0) = "0" AndAlso txtLateralDiameter.Text.Length > 1 'remove all leading zero
+                If txtLateralDiameter.Text(1) = "." Then Exit While 'Need this to avoid infinite loop.
                 txtLateralDiameter.Text = txtLateralDiameter.Text.Remove(0, 1) 'Remove first character
             End While
 
@@ -249,16 +247,16 @@ Partial Public Class frmMain
                 Exit Sub
             End If
 
-            If txtSpanLength.Text.Item(txtSpanLength.Text.Length - 1) = "." Then ' e.g. user input W = "123."
+            If txtSpanLength.Text(txtSpanLength.Text.Length - 1) = "." Then ' e.g. user input W = "123."
                 txtSpanLength.Text = txtSpanLength.Text.Remove(txtSpanLength.Text.Length - 1, 1) 'Remove last character
             End If
 
-            If txtSpanLength.Text.Item(0) = "." Then ' e.g.  user input w = ".123"
+            If txtSpanLength.Text(0) = "." Then ' e.g.  user input w = ".123"
                 txtSpanLength.Text = txtSpanLength.Text.Remove(0, 1)
             End If
 
-            While txtSpanLength.Text.Item(0) = "0" AndAlso txtSpanLength.Text.Length > 1 'remove all leading zero
-                If txtSpanLength.Text.Item(1) = "." Then Exit While 'Need this to avoid infinite loop.
+            While txtSpanLength.Text(0) = "0" AndAlso txtSpanLength.Text.Length > 1 'remove all leading zero
+                If txtSpanLength.Text(1) = "." Then Exit While 'Need this to avoid infinite loop.
                 txtSpanLength.Text = txtSpanLength.Text.Remove(0, 1) 'Remove first character
             End While
 
@@ -296,16 +294,16 @@ Partial Public Class frmMain
                 Exit Sub
             End If
 
-            If txtSpanAlt.Text.Item(txtSpanAlt.Text.Length - 1) = "." Then ' e.g. user input W = "123."
+            If txtSpanAlt.Text(txtSpanAlt.Text.Length - 1) = "." Then ' e.g. user input W = "123."
                 txtSpanAlt.Text = txtSpanAlt.Text.Remove(txtSpanAlt.Text.Length - 1, 1) 'Remove last character
             End If
 
-            If txtSpanAlt.Text.Item(0) = "." Then ' e.g.  user input w = ".123"
+            If txtSpanAlt.Text(0) = "." Then ' e.g.  user input w = ".123"
                 txtSpanAlt.Text = txtSpanAlt.Text.Remove(0, 1)
             End If
 
-            While txtSpanAlt.Text.Item(0) = "0" AndAlso txtSpanAlt.Text.Length > 1 'remove all leading zero
-                If txtSpanAlt.Text.Item(1) = "." Then Exit While 'Need this to avoid infinite loop.
+            While txtSpanAlt.Text(0) = "0" AndAlso txtSpanAlt.Text.Length > 1 'remove all leading zero
+                If txtSpanAlt.Text(1) = "." Then Exit While 'Need this to avoid infinite loop.
                 txtSpanAlt.Text = txtSpanAlt.Text.Remove(0, 1) 'Remove first character
             End While
 
@@ -342,16 +340,16 @@ Partial Public Class frmMain
                 Exit Sub
             End If
 
-            If txtSuppTowrHeight.Text.Item(txtSuppTowrHeight.Text.Length - 1) = "." Then ' e.g. user input W = "123."
+            If txtSuppTowrHeight.Text(txtSuppTowrHeight.Text.Length - 1) = "." Then ' e.g. user input W = "123."
                 txtSuppTowrHeight.Text = txtSuppTowrHeight.Text.Remove(txtSuppTowrHeight.Text.Length - 1, 1) 'Remove last character
             End If
 
-            If txtSuppTowrHeight.Text.Item(0) = "." Then ' e.g.  user input w = ".123"
+            If txtSuppTowrHeight.Text(0) = "." Then ' e.g.  user input w = ".123"
                 txtSuppTowrHeight.Text = txtSuppTowrHeight.Text.Remove(0, 1)
             End If
 
-            While txtSuppTowrHeight.Text.Item(0) = "0" AndAlso txtSuppTowrHeight.Text.Length > 1 'remove all leading zero
-                If txtSuppTowrHeight.Text.Item(1) = "." Then Exit While 'Need this to avoid infinite loop.
+            While txtSuppTowrHeight.Text(0) = "0" AndAlso txtSuppTowrHeight.Text.Length > 1 'remove all leading zero
+                If txtSuppTowrHeight.Text(1) = "." Then Exit While 'Need this to avoid infinite loop.
                 txtSuppTowrHeight.Text = txtSuppTowrHeight.Text.Remove(0, 1) 'Remove first character
             End While
 
@@ -388,16 +386,16 @@ Partial Public Class frmMain
                 Exit Sub
             End If
 
-            If txtAvDrptubLength.Text.Item(txtAvDrptubLength.Text.Length - 1) = "." Then ' e.g. user input W = "123."
+            If txtAvDrptubLength.Text(txtAvDrptubLength.Text.Length - 1) = "." Then ' e.g. user input W = "123."
                 txtAvDrptubLength.Text = txtAvDrptubLength.Text.Remove(txtAvDrptubLength.Text.Length - 1, 1) 'Remove last character
             End If
 
-            If txtAvDrptubLength.Text.Item(0) = "." Then ' e.g.  user input w = ".123"
+            If txtAvDrptubLength.Text(0) = "." Then ' e.g.  user input w = ".123"
                 txtAvDrptubLength.Text = txtAvDrptubLength.Text.Remove(0, 1)
             End If
 
-            While txtAvDrptubLength.Text.Item(0) = "0" AndAlso txtAvDrptubLength.Text.Length > 1 'remove all leading zero
-                If txtAvDrptubLength.Text.Item(1) = "." Then Exit While 'Need this to avoid infinite loop.
+            While txtAvDrptubLength.Text(0) = "0" AndAlso txtAvDrptubLength.Text.Length > 1 'remove all leading zero
+                If txtAvDrptubLength.Text(1) = "." Then Exit While 'Need this to avoid infinite loop.
                 txtAvDrptubLength.Text = txtAvDrptubLength.Text.Remove(0, 1) 'Remove first character
             End While
 
@@ -434,16 +432,16 @@ Partial Public Class frmMain
                 Exit Sub
             End If
 
-            If txtEmitrAbgrClearance.Text.Item(txtEmitrAbgrClearance.Text.Length - 1) = "." Then ' e.g. user input W = "123."
+            If txtEmitrAbgrClearance.Text(txtEmitrAbgrClearance.Text.Length - 1) = "." Then ' e.g. user input W = "123."
                 txtEmitrAbgrClearance.Text = txtEmitrAbgrClearance.Text.Remove(txtEmitrAbgrClearance.Text.Length - 1, 1) 'Remove last character
             End If
 
-            If txtEmitrAbgrClearance.Text.Item(0) = "." Then ' e.g.  user input w = ".123"
+            If txtEmitrAbgrClearance.Text(0) = "." Then ' e.g.  user input w = ".123"
                 txtEmitrAbgrClearance.Text = txtEmitrAbgrClearance.Text.Remove(0, 1)
             End If
 
-            While txtEmitrAbgrClearance.Text.Item(0) = "0" AndAlso txtEmitrAbgrClearance.Text.Length > 1 'remove all leading zero
-                If txtEmitrAbgrClearance.Text.Item(1) = "." Then Exit While 'Need this to avoid infinite loop.
+            While txtEmitrAbgrClearance.Text(0) = "0" AndAlso txtEmitrAbgrClearance.Text.Length > 1 'remove all leading zero
+                If txtEmitrAbgrClearance.Text(1) = "." Then Exit While 'Need this to avoid infinite loop.
                 txtEmitrAbgrClearance.Text = txtEmitrAbgrClearance.Text.Remove(0, 1) 'Remove first character
             End While
 
@@ -482,16 +480,16 @@ Partial Public Class frmMain
                 Exit Sub
             End If
 
-            If txtNumberOfSpans.Text.Item(txtNumberOfSpans.Text.Length - 1) = "." Then ' e.g. user input W = "123."
+            If txtNumberOfSpans.Text(txtNumberOfSpans.Text.Length - 1) = "." Then ' e.g. user input W = "123."
                 txtNumberOfSpans.Text = txtNumberOfSpans.Text.Remove(txtNumberOfSpans.Text.Length - 1, 1) 'Remove last character
             End If
 
-            If txtNumberOfSpans.Text.Item(0) = "." Then ' e.g.  user input w = ".123"
+            If txtNumberOfSpans.Text(0) = "." Then ' e.g.  user input w = ".123"
                 txtNumberOfSpans.Text = txtNumberOfSpans.Text.Remove(0, 1)
             End If
 
-            While txtNumberOfSpans.Text.Item(0) = "0" AndAlso txtNumberOfSpans.Text.Length > 1 'remove all leading zero
-                If txtNumberOfSpans.Text.Item(1) = "." Then Exit While 'Need this to avoid infinite loop.
+            While txtNumberOfSpans.Text(0) = "0" AndAlso txtNumberOfSpans.Text.Length > 1 'remove all leading zero
+                If txtNumberOfSpans.Text(1) = "." Then Exit While 'Need this to avoid infinite loop.
                 txtNumberOfSpans.Text = txtNumberOfSpans.Text.Remove(0, 1) 'Remove first character
             End While
 
@@ -516,16 +514,16 @@ Partial Public Class frmMain
                 Exit Sub
             End If
 
-            If txtNumLinks.Text.Item(txtNumLinks.Text.Length - 1) = "." Then ' e.g. user input W = "123."
+            If txtNumLinks.Text(txtNumLinks.Text.Length - 1) = "." Then ' e.g. user input W = "123."
                 txtNumLinks.Text = txtNumLinks.Text.Remove(txtNumLinks.Text.Length - 1, 1) 'Remove last character
             End If
 
-            If txtNumLinks.Text.Item(0) = "." Then ' e.g.  user input w = ".123"
+            If txtNumLinks.Text(0) = "." Then ' e.g.  user input w = ".123"
                 txtNumLinks.Text = txtNumLinks.Text.Remove(0, 1)
             End If
 
-            While txtNumLinks.Text.Item(0) = "0" AndAlso txtNumLinks.Text.Length > 1 'remove all leading zero
-                If txtNumLinks.Text.Item(1) = "." Then Exit While 'Need this to avoid infinite loop.
+            While txtNumLinks.Text(0) = "0" AndAlso txtNumLinks.Text.Length > 1 'remove all leading zero
+                If txtNumLinks.Text(1) = "." Then Exit While 'Need this to avoid infinite loop.
                 txtNumLinks.Text = txtNumLinks.Text.Remove(0, 1) 'Remove first character
             End While
 
@@ -548,16 +546,16 @@ Partial Public Class frmMain
                 Exit Sub
             End If
 
-            If txtNumNodes.Text.Item(txtNumNodes.Text.Length - 1) = "." Then ' e.g. user input W = "123."
+            If txtNumNodes.Text(txtNumNodes.Text.Length - 1) = "." Then ' e.g. user input W = "123."
                 txtNumNodes.Text = txtNumNodes.Text.Remove(txtNumNodes.Text.Length - 1, 1) 'Remove last character
             End If
 
-            If txtNumNodes.Text.Item(0) = "." Then ' e.g.  user input w = ".123"
+            If txtNumNodes.Text(0) = "." Then ' e.g.  user input w = ".123"
                 txtNumNodes.Text = txtNumNodes.Text.Remove(0, 1)
             End If
 
-            While txtNumNodes.Text.Item(0) = "0" AndAlso txtNumNodes.Text.Length > 1 'remove all leading zero
-                If txtNumNodes.Text.Item(1) = "." Then Exit While 'Need this to avoid infinite loop.
+            While txtNumNodes.Text(0) = "0" AndAlso txtNumNodes.Text.Length > 1 'remove all leading zero
+                If txtNumNodes.Text(1) = "." Then Exit While 'Need this to avoid infinite loop.
                 txtNumNodes.Text = txtNumNodes.Text.Remove(0, 1) 'Remove first character
             End While
 
