@@ -369,7 +369,7 @@ Partial Public Class frmMain
   End Sub
 
 
-  Private Sub txtNumLinks_Enter(sender As Object, e As EventArgs)
+  Private Sub txtNumLinks_Enter(sender As Object, e As EventArgs) Handles txtNumLinks.Enter
 
     'Note that the txtNumLinks text box may only accept whole numbers
     'Therefore Set the number of decimal point to a value of Zero (0).
@@ -384,7 +384,7 @@ Partial Public Class frmMain
   End Sub
 
 
-  Private Sub txtNumLinks_TextChanged(sender As Object, e As EventArgs)
+  Private Sub txtNumLinks_TextChanged(sender As Object, e As EventArgs) Handles txtNumLinks.TextChanged
     'Ensure the text box receives focus in order to automatic select
     'all text to be changed inaddition to executing the
     '_Enter event procedure for the control.
@@ -393,7 +393,7 @@ Partial Public Class frmMain
   End Sub
 
 
-  Private Sub txtNumNodes_Enter(sender As Object, e As EventArgs)
+  Private Sub txtNumNodes_Enter(sender As Object, e As EventArgs) Handles txtNumNodes.Enter
 
     'Note that the txtNumNodes text box may only accept whole numbers
     'Therefore Set the number of decimal point to a value of Zero (0).
@@ -408,7 +408,7 @@ Partial Public Class frmMain
   End Sub
 
 
-  Private Sub txtNumNodes_TextChanged(sender As Object, e As EventArgs)
+  Private Sub txtNumNodes_TextChanged(sender As Object, e As EventArgs) Handles txtNumNodes.TextChanged
     'Ensure the text box receives focus in order to automatic select
     'all text to be changed inaddition to executing the
     '_Enter event procedure for the control.

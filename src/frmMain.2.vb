@@ -260,6 +260,9 @@ Partial Public Class frmMain
 
     Private Sub lstProjectNames_SelectedIndexChanged(ByVal sender As Object, ByVal e As EventArgs) Handles lstProjectNames.SelectedIndexChanged
 
+        ' Mono clears the selection of a sorted list when an item is added, and raises this event
+        ' with nothing selected; the current project name stays as it was.
+        If lstProjectNames.SelectedItem Is Nothing Then Exit Sub
         ' ASSIGN PROJECTNAME LISTBOX SELECTEDITEM TO THE CURRENTPROJECTNAME VARIABLE
         strCurrentProjectName = lstProjectNames.SelectedItem.ToString
 

@@ -36,6 +36,8 @@ Friend Class DialogAnswerer
     Implements IDisposable
 
     Private ReadOnly answers As New Queue(Of Action(Of Form))
+    Private ReadOnly answering As New HashSet(Of Form)
+    Private ReadOnly answered As New List(Of Form)
     Private ReadOnly timer As New Timer With {.Interval = 50}
     Public ReadOnly Captions As New List(Of String)
 
@@ -49,21 +51,36 @@ Friend Class DialogAnswerer
 
     Private Sub OnTick(sender As Object, e As EventArgs)
         Dim dialog As Form = Application.OpenForms.Cast(Of Form)().LastOrDefault(Function(f) f.Modal AndAlso f.Visible)
-        If dialog Is Nothing OrElse dialog.Tag IsNot Nothing Then Return
-        dialog.Tag = "answered"
-        Captions.Add(dialog.Text)
-        If answers.Count > 0 Then
-            answers.Dequeue()(dialog)
-        Else
-            dialog.DialogResult = DialogResult.OK
-        End If
+        If dialog Is Nothing OrElse answering.Contains(dialog) OrElse dialog.DialogResult <> DialogResult.None Then Return
+        answering.Add(dialog)
+        answered.Add(dialog)
+        Captions.Add(dialog.Text.Trim())
+        Dim answer As Action(Of Form) = If(answers.Count > 0, answers.Dequeue(), Press(DialogResult.OK))
+        ' Answered after this tick returns, so that the timer ticks again for a dialog the answer opens.
+        dialog.BeginInvoke(CType(Sub()
+                                     answer(dialog)
+                                     answering.Remove(dialog)
+                                 End Sub, MethodInvoker))
     End Sub
 
     Shared Function Press(result As DialogResult) As Action(Of Form)
         Return Sub(dialog) dialog.DialogResult = result
     End Function
 
+    ''' <summary>Types the text into the dialog's text box and presses its Ok button.</summary>
+    Shared Function Enter(text As String) As Action(Of Form)
+        Return Sub(dialog)
+                   dialog.Controls.OfType(Of TextBox)().Single().Text = text
+                   dialog.Controls.OfType(Of Button)().Single(Function(b) b.Name = "btnOk").PerformClick()
+               End Sub
+    End Function
+
+    ''' <summary>
+    ''' Disposes the answered dialogs while their owner lives: Mono's finalizer of an undisposed
+    ''' dialog reaches into its owner, and fails once the owner is disposed.
+    ''' </summary>
     Public Sub Dispose() Implements IDisposable.Dispose
         timer.Dispose()
+        answered.ForEach(Sub(dialog) dialog.Dispose())
     End Sub
 End Class
