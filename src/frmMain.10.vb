@@ -523,6 +523,16 @@ Partial Public Class frmMain
 
 
   ''' <summary>
+  ''' Mono cannot commit an emptied cell, raises this event and keeps the cell in edit mode, which
+  ''' later fails when the rows are cleared. The cell gets back the value it had, as an empty cell
+  ''' does on Tab.
+  ''' </summary>
+  Private Sub dgvInputDataTable_DataError(sender As Object, e As DataGridViewDataErrorEventArgs) Handles dgvInputDataTable.DataError
+    dgvInputDataTable.CancelEdit()
+  End Sub
+
+
+  ''' <summary>
   ''' Runs for every key before the editing box gets it. Tab, Shift+Tab and the arrow keys tidy the
   ''' text before the cell is left, and all other keys update the dot count used by
   ''' TextBox_KeyPress. For example, "007.5" becomes "7.5", "00.5" becomes "0.5", "000" becomes "0"

@@ -53,10 +53,6 @@ Public Class ProjectTests
         End Using
     End Sub
 
-    Private Shared Function Template(configFolder As String, spans As Integer) As String
-        Return Path.Combine(Templates, configFolder, "InputData_LinLat_" & spans & ".Inp")
-    End Function
-
     <Fact>
     Sub InputDataShowsTheValuesOfTheFile()
         Dim dir As String = NewWorkFolder()
@@ -134,6 +130,11 @@ Public Class ProjectTests
             Assert.Equal("007.5", cell.Text)
             PressTab(cell)
             Assert.Equal("7.5", cell.Text)
+
+            cell.Text = ""
+            form.btnSimulation.Focus()
+            Assert.False(form.dgvInputDataTable.IsCurrentCellInEditMode)
+            Assert.Equal(2.5, CDbl(form.dgvInputDataTable.Rows(0).Cells(3).Value))
         End Using
     End Sub
 

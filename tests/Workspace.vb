@@ -8,8 +8,13 @@ Friend Module Workspace
     Function NewWorkFolder() As String
         Dim dir As String = Path.Combine(Path.GetTempPath(), "dorvavel_" & Guid.NewGuid().ToString("N"))
         My.Computer.FileSystem.CopyDirectory(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Projects"), Path.Combine(dir, "Projects"))
+        File.Copy(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "HydrSimLaterals.exe"), Path.Combine(dir, "HydrSimLaterals.exe"))
         ChDir(dir)
         Return dir
+    End Function
+
+    Function Template(configFolder As String, spans As Integer) As String
+        Return Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Projects", "Templates_InputDataFiles", configFolder, "InputData_LinLat_" & spans & ".Inp")
     End Function
 
     ''' <summary>Makes a project folder holding the given input file.</summary>
