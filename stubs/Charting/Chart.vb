@@ -1,10 +1,15 @@
 ' STAND-IN: a plain replacement for the chart control of System.Windows.Forms.DataVisualization.
 ' Mono's copy of that assembly is an empty shell that throws, so on other systems than Windows
 ' DorvaVel builds against this one. It holds only the types and members that DorvaVel uses and
-' keeps what the code sets: chart areas, axes, series and their points, legends and titles.
+' keeps what the code sets: chart areas, axes, series and their points, legends and titles. It
+' draws them plainly (title, axes with ticks, axis titles, one line per series, the legend) on
+' the screen and into the PNG file that SaveImage writes.
 Imports System.Collections.ObjectModel
 Imports System.ComponentModel
 Imports System.Drawing
+Imports System.Drawing.Drawing2D
+Imports System.Drawing.Imaging
+Imports System.IO
 Imports System.Windows.Forms
 
 Namespace System.Windows.Forms.DataVisualization.Charting
@@ -193,6 +198,89 @@ Namespace System.Windows.Forms.DataVisualization.Charting
         End Sub
 
         Public Sub SaveImage(ByVal imageFileName As String, ByVal format As ChartImageFormat)
+            Using picture As New Bitmap(Width, Height), file As New FileStream(imageFileName, FileMode.Create)
+                Using graphics As Graphics = Graphics.FromImage(picture)
+                    Draw(graphics)
+                End Using
+                picture.Save(file, ImageFormat.Png)
+            End Using
+        End Sub
+
+        Protected Overrides Sub OnPaint(ByVal e As PaintEventArgs)
+            MyBase.OnPaint(e)
+            Draw(e.Graphics)
+        End Sub
+
+        ''' <summary>The axis range: Minimum to Maximum where they are set, else the data's own.</summary>
+        Private Shared Function Range(ByVal axis As Axis, ByVal values As IEnumerable(Of Double)) As Double()
+            Dim low As Double = If(Double.IsNaN(axis.Minimum), If(values.Any(), values.Min(), 0), axis.Minimum)
+            Dim high As Double = If(Double.IsNaN(axis.Maximum), If(values.Any(), values.Max(), 1), axis.Maximum)
+            If high <= low Then high = low + 1
+            Return {low, high, If(axis.Interval > 0, axis.Interval, (high - low) / 5)}
+        End Function
+
+        Private Shared Function MakePen(ByVal color As Color, ByVal width As Integer, ByVal style As ChartDashStyle) As Pen
+            Return New Pen(color, width) With {.DashStyle = If(style = ChartDashStyle.Dash, DashStyle.Dash, DashStyle.Solid)}
+        End Function
+
+        Private Sub Draw(ByVal graphics As Graphics)
+            graphics.Clear(Color.White)
+            Using border As Pen = MakePen(BorderlineColor, BorderlineWidth, BorderlineDashStyle)
+                graphics.DrawRectangle(border, 0, 0, Width - 1, Height - 1)
+            End Using
+            Dim top As Integer = 10
+            If Titles.Count > 0 Then
+                graphics.DrawString(Titles(0).Text, Titles(0).Font, Brushes.Black, New RectangleF(0, top, Width, 30), New StringFormat With {.Alignment = StringAlignment.Center})
+                top += 30
+            End If
+            If ChartAreas.Count = 0 Then Return
+            Dim area As ChartArea = ChartAreas(0)
+            Dim drawn As List(Of Series) = Series.Where(Function(s) s.Points.Count > 0).ToList()
+            Dim x As Double() = Range(area.AxisX, drawn.SelectMany(Function(s) s.Points).Select(Function(p) p.XValue))
+            Dim y As Double() = Range(area.AxisY, drawn.SelectMany(Function(s) s.Points).Select(Function(p) p.YValues(0)))
+            Dim plot As New Rectangle(80, top + 20, Width - 110, Height - top - 85)
+            If plot.Width <= 0 OrElse plot.Height <= 0 Then Return
+            Dim toX As Func(Of Double, Single) = Function(v) CSng(plot.Left + (v - x(0)) / (x(1) - x(0)) * plot.Width)
+            Dim toY As Func(Of Double, Single) = Function(v) CSng(plot.Bottom - (v - y(0)) / (y(1) - y(0)) * plot.Height)
+
+            Using grid As Pen = MakePen(area.AxisX.MajorGrid.LineColor, 1, area.AxisX.MajorGrid.LineDashStyle)
+                For tick As Double = x(0) To x(1) + x(2) / 1000 Step x(2)
+                    graphics.DrawLine(grid, toX(tick), plot.Top, toX(tick), plot.Bottom)
+                    graphics.DrawString(tick.ToString("G4"), area.AxisX.LabelStyle.Font, Brushes.Black, toX(tick), plot.Bottom + 4, New StringFormat With {.Alignment = StringAlignment.Center})
+                Next
+            End Using
+            Using grid As Pen = MakePen(area.AxisY.MajorGrid.LineColor, 1, area.AxisY.MajorGrid.LineDashStyle)
+                For tick As Double = y(0) To y(1) + y(2) / 1000 Step y(2)
+                    graphics.DrawLine(grid, plot.Left, toY(tick), plot.Right, toY(tick))
+                    graphics.DrawString(tick.ToString("G4"), area.AxisY.LabelStyle.Font, Brushes.Black, plot.Left - 4, toY(tick) - 7, New StringFormat With {.Alignment = StringAlignment.Far})
+                Next
+            End Using
+            graphics.DrawRectangle(Pens.Black, plot)
+            graphics.DrawString(area.AxisX.Title, area.AxisX.TitleFont, Brushes.Black, New RectangleF(plot.Left, plot.Bottom + 24, plot.Width, 24), New StringFormat With {.Alignment = StringAlignment.Center})
+            Dim state As GraphicsState = graphics.Save()
+            graphics.TranslateTransform(8, plot.Bottom)
+            graphics.RotateTransform(-90)
+            graphics.DrawString(area.AxisY.Title, area.AxisY.TitleFont, Brushes.Black, New RectangleF(0, 0, plot.Height, 24), New StringFormat With {.Alignment = StringAlignment.Center})
+            graphics.Restore(state)
+
+            graphics.SetClip(plot)
+            For Each line As Series In drawn.Where(Function(s) s.Points.Count > 1)
+                Using pen As New Pen(line.Color, line.BorderWidth)
+                    graphics.DrawLines(pen, line.Points.Select(Function(p) New PointF(toX(p.XValue), toY(p.YValues(0)))).ToArray())
+                End Using
+            Next
+            graphics.ResetClip()
+
+            If Legends.Any(Function(l) l.Enabled) Then
+                Dim entryTop As Integer = plot.Top + 6
+                For Each line As Series In drawn
+                    Using pen As New Pen(line.Color, 2)
+                        graphics.DrawLine(pen, plot.Right - 150, entryTop + 8, plot.Right - 125, entryTop + 8)
+                    End Using
+                    graphics.DrawString(line.Name, Font, Brushes.Black, plot.Right - 120, entryTop)
+                    entryTop += 18
+                Next
+            End If
         End Sub
     End Class
 
