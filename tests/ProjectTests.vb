@@ -1,7 +1,5 @@
 Public Class ProjectTests
 
-    Private Shared ReadOnly Templates As String = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Projects", "Templates_InputDataFiles")
-
     Private Shared Function ProjectDir(dir As String, name As String) As String
         Return Path.Combine(dir, "Projects", "DrptubePrvEmitter", name)
     End Function
@@ -20,13 +18,13 @@ Public Class ProjectTests
             Assert.Equal({"alpha", "beta"}, form.lstProjectNames.Items.Cast(Of String)().OrderBy(Function(n) n))
             Assert.Equal("beta", form.lstProjectNames.SelectedItem)
             Assert.True(Directory.Exists(Path.Combine(ProjectDir(dir, "beta"), "Charts")))
-            Assert.Equal(File.ReadAllText(Path.Combine(Templates, "DrptubePrvEmitter", "InputData_LinLat_6.Inp")),
+            Assert.Equal(File.ReadAllText(Template("DrptubePrvEmitter", 6)),
                          File.ReadAllText(Path.Combine(ProjectDir(dir, "beta"), "InputData_LinLat.Inp")))
 
             Using answerer As New DialogAnswerer(DialogAnswerer.Enter("gamma"), DialogAnswerer.Enter("15"), DialogAnswerer.Press(DialogResult.OK))
                 form.btnNewProject_Tool.PerformClick()
             End Using
-            Assert.Equal(File.ReadAllText(Path.Combine(Templates, "DrptubePrvEmitter", "InputData_LinLat_12.Inp")),
+            Assert.Equal(File.ReadAllText(Template("DrptubePrvEmitter", 12)),
                          File.ReadAllText(Path.Combine(ProjectDir(dir, "gamma"), "InputData_LinLat.Inp")))
 
             Using answerer As New DialogAnswerer(DialogAnswerer.Enter("alpha"), DialogAnswerer.Press(DialogResult.OK))
@@ -48,7 +46,7 @@ Public Class ProjectTests
                 Assert.Equal({"Projects folder", "New Project Name", "Number of Spans", "Current Project"}, answerer.Captions)
             End Using
             Assert.Equal({"delta"}, form.lstProjectNames.Items.Cast(Of String)())
-            Assert.Equal(File.ReadAllText(Path.Combine(Templates, "EmitterOnLat", "InputData_LinLat_7.Inp")),
+            Assert.Equal(File.ReadAllText(Template("EmitterOnLat", 7)),
                          File.ReadAllText(Path.Combine(dir, "Projects", "EmitterOnLat", "delta", "InputData_LinLat.Inp")))
         End Using
     End Sub

@@ -2,13 +2,12 @@ Public Class TemplateTests
 
     <Fact>
     Sub EveryTemplateIsReadWithoutAnErrorReportAndGivesItsDeclaredCounts()
-        Dim templates As String = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Projects", "Templates_InputDataFiles")
         Dim configurations As New Dictionary(Of String, String) From {
             {"DrptubePrvEmitter", "Droptube-Prv-Emitter"}, {"DrptubeEmitter", "Droptube-Emitter"}, {"EmitterOnLat", "Emitter-On-Lateral"}}
         For Each configuration As KeyValuePair(Of String, String) In configurations
             For spans As Integer = 6 To 12
                 ChDir(Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), "dorvavel_" & Guid.NewGuid().ToString("N"))).FullName)
-                File.Copy(Path.Combine(templates, configuration.Key, "InputData_LinLat_" & spans & ".Inp"), "InputData_LinLat.Inp")
+                File.Copy(Template(configuration.Key, spans), "InputData_LinLat.Inp")
                 Dim head, setPressure, margin, maxInlet, temperature, length, diameter, spanLength, spanAlt, tower, droptube, clearance As Double
                 Dim spanCount, links, nodes, segments, emitters, nonTabular, tableRows As Integer
                 Dim table(2000, 23) As Double
