@@ -308,8 +308,8 @@ Partial Public Class frmMain
                     ' SelectedIndex to 0 throws; that exception, not a count check, is what
                     ' reaches the "no project is found" branch below. An intProjectIndex
                     ' beyond the item count takes the same path.
-                    lstProjectNames.SelectedIndex = 0
                     blnIsJustDel = False
+                    lstProjectNames.SelectedIndex = 0
                 ElseIf blnIsJustCopy = True Or blnIsJustRename = True Then
                     lstProjectNames.SelectedItem = strCurrentProjectName
                     blnIsJustCopy = False

@@ -52,12 +52,12 @@ Partial Public Class frmMain
             End If
 
             ' Only one character is removed, so ".123" becomes "123" and "..5" becomes ".5".
-            If txtPrvMaxInletPres.Text(0) = "." Then ' e.g.  user input w = ".123"
+            If txtPrvMaxInletPres.Text.Length > 0 AndAlso txtPrvMaxInletPres.Text(0) = "." Then ' e.g.  user input w = ".123"
                 txtPrvMaxInletPres.Text = txtPrvMaxInletPres.Text.Remove(0, 1)
             End If
 
             ' The length test keeps a lone zero, so "000" ends as "0" and "0070" ends as "70".
-            While txtPrvMaxInletPres.Text(0) = "0" AndAlso txtPrvMaxInletPres.Text.Length > 1 'remove all leading zero
+            While txtPrvMaxInletPres.Text.Length > 1 AndAlso txtPrvMaxInletPres.Text(0) = "0" 'remove all leading zero
                 ' Exiting keeps the zero in front of a decimal point, so "00.5" stops at "0.5"
                 ' instead of becoming ".5".
                 If txtPrvMaxInletPres.Text(1) = "." Then Exit While 'Need this to avoid infinite loop.
@@ -113,11 +113,11 @@ Partial Public Class frmMain
                 txtWatTemp.Text = txtWatTemp.Text.Remove(txtWatTemp.Text.Length - 1, 1) 'Remove last character
             End If
 
-            If txtWatTemp.Text(0) = "." Then ' e.g.  user input w = ".123"
+            If txtWatTemp.Text.Length > 0 AndAlso txtWatTemp.Text(0) = "." Then ' e.g.  user input w = ".123"
                 txtWatTemp.Text = txtWatTemp.Text.Remove(0, 1)
             End If
 
-            While txtWatTemp.Text(0) = "0" AndAlso txtWatTemp.Text.Length > 1 'remove all leading zero
+            While txtWatTemp.Text.Length > 1 AndAlso txtWatTemp.Text(0) = "0" 'remove all leading zero
                 If txtWatTemp.Text(1) = "." Then Exit While 'Need this to avoid infinite loop.
                 txtWatTemp.Text = txtWatTemp.Text.Remove(0, 1) 'Remove first character
             End While
@@ -159,11 +159,11 @@ Partial Public Class frmMain
                 txtLateralLength.Text = txtLateralLength.Text.Remove(txtLateralLength.Text.Length - 1, 1) 'Remove last character
             End If
 
-            If txtLateralLength.Text(0) = "." Then ' e.g.  user input w = ".123"
+            If txtLateralLength.Text.Length > 0 AndAlso txtLateralLength.Text(0) = "." Then ' e.g.  user input w = ".123"
                 txtLateralLength.Text = txtLateralLength.Text.Remove(0, 1)
             End If
 
-            While txtLateralLength.Text(0) = "0" AndAlso txtLateralLength.Text.Length > 1 'remove all leading zero
+            While txtLateralLength.Text.Length > 1 AndAlso txtLateralLength.Text(0) = "0" 'remove all leading zero
                 If txtLateralLength.Text(1) = "." Then Exit While 'Need this to avoid infinite loop.
                 txtLateralLength.Text = txtLateralLength.Text.Remove(0, 1) 'Remove first character
             End While
@@ -205,11 +205,11 @@ Partial Public Class frmMain
                 txtLateralDiameter.Text = txtLateralDiameter.Text.Remove(txtLateralDiameter.Text.Length - 1, 1) 'Remove last character
             End If
 
-            If txtLateralDiameter.Text(0) = "." Then ' e.g.  user input w = ".123"
+            If txtLateralDiameter.Text.Length > 0 AndAlso txtLateralDiameter.Text(0) = "." Then ' e.g.  user input w = ".123"
                 txtLateralDiameter.Text = txtLateralDiameter.Text.Remove(0, 1)
             End If
 
-            While txtLateralDiameter.Text(0) = "0" AndAlso txtLateralDiameter.Text.Length > 1 'remove all leading zero
+            While txtLateralDiameter.Text.Length > 1 AndAlso txtLateralDiameter.Text(0) = "0" 'remove all leading zero
                 If txtLateralDiameter.Text(1) = "." Then Exit While 'Need this to avoid infinite loop.
                 txtLateralDiameter.Text = txtLateralDiameter.Text.Remove(0, 1) 'Remove first character
             End While
@@ -251,11 +251,11 @@ Partial Public Class frmMain
                 txtSpanLength.Text = txtSpanLength.Text.Remove(txtSpanLength.Text.Length - 1, 1) 'Remove last character
             End If
 
-            If txtSpanLength.Text(0) = "." Then ' e.g.  user input w = ".123"
+            If txtSpanLength.Text.Length > 0 AndAlso txtSpanLength.Text(0) = "." Then ' e.g.  user input w = ".123"
                 txtSpanLength.Text = txtSpanLength.Text.Remove(0, 1)
             End If
 
-            While txtSpanLength.Text(0) = "0" AndAlso txtSpanLength.Text.Length > 1 'remove all leading zero
+            While txtSpanLength.Text.Length > 1 AndAlso txtSpanLength.Text(0) = "0" 'remove all leading zero
                 If txtSpanLength.Text(1) = "." Then Exit While 'Need this to avoid infinite loop.
                 txtSpanLength.Text = txtSpanLength.Text.Remove(0, 1) 'Remove first character
             End While
@@ -298,11 +298,11 @@ Partial Public Class frmMain
                 txtSpanAlt.Text = txtSpanAlt.Text.Remove(txtSpanAlt.Text.Length - 1, 1) 'Remove last character
             End If
 
-            If txtSpanAlt.Text(0) = "." Then ' e.g.  user input w = ".123"
+            If txtSpanAlt.Text.Length > 0 AndAlso txtSpanAlt.Text(0) = "." Then ' e.g.  user input w = ".123"
                 txtSpanAlt.Text = txtSpanAlt.Text.Remove(0, 1)
             End If
 
-            While txtSpanAlt.Text(0) = "0" AndAlso txtSpanAlt.Text.Length > 1 'remove all leading zero
+            While txtSpanAlt.Text.Length > 1 AndAlso txtSpanAlt.Text(0) = "0" 'remove all leading zero
                 If txtSpanAlt.Text(1) = "." Then Exit While 'Need this to avoid infinite loop.
                 txtSpanAlt.Text = txtSpanAlt.Text.Remove(0, 1) 'Remove first character
             End While
@@ -344,11 +344,11 @@ Partial Public Class frmMain
                 txtSuppTowrHeight.Text = txtSuppTowrHeight.Text.Remove(txtSuppTowrHeight.Text.Length - 1, 1) 'Remove last character
             End If
 
-            If txtSuppTowrHeight.Text(0) = "." Then ' e.g.  user input w = ".123"
+            If txtSuppTowrHeight.Text.Length > 0 AndAlso txtSuppTowrHeight.Text(0) = "." Then ' e.g.  user input w = ".123"
                 txtSuppTowrHeight.Text = txtSuppTowrHeight.Text.Remove(0, 1)
             End If
 
-            While txtSuppTowrHeight.Text(0) = "0" AndAlso txtSuppTowrHeight.Text.Length > 1 'remove all leading zero
+            While txtSuppTowrHeight.Text.Length > 1 AndAlso txtSuppTowrHeight.Text(0) = "0" 'remove all leading zero
                 If txtSuppTowrHeight.Text(1) = "." Then Exit While 'Need this to avoid infinite loop.
                 txtSuppTowrHeight.Text = txtSuppTowrHeight.Text.Remove(0, 1) 'Remove first character
             End While
@@ -390,11 +390,11 @@ Partial Public Class frmMain
                 txtAvDrptubLength.Text = txtAvDrptubLength.Text.Remove(txtAvDrptubLength.Text.Length - 1, 1) 'Remove last character
             End If
 
-            If txtAvDrptubLength.Text(0) = "." Then ' e.g.  user input w = ".123"
+            If txtAvDrptubLength.Text.Length > 0 AndAlso txtAvDrptubLength.Text(0) = "." Then ' e.g.  user input w = ".123"
                 txtAvDrptubLength.Text = txtAvDrptubLength.Text.Remove(0, 1)
             End If
 
-            While txtAvDrptubLength.Text(0) = "0" AndAlso txtAvDrptubLength.Text.Length > 1 'remove all leading zero
+            While txtAvDrptubLength.Text.Length > 1 AndAlso txtAvDrptubLength.Text(0) = "0" 'remove all leading zero
                 If txtAvDrptubLength.Text(1) = "." Then Exit While 'Need this to avoid infinite loop.
                 txtAvDrptubLength.Text = txtAvDrptubLength.Text.Remove(0, 1) 'Remove first character
             End While
@@ -436,11 +436,11 @@ Partial Public Class frmMain
                 txtEmitrAbgrClearance.Text = txtEmitrAbgrClearance.Text.Remove(txtEmitrAbgrClearance.Text.Length - 1, 1) 'Remove last character
             End If
 
-            If txtEmitrAbgrClearance.Text(0) = "." Then ' e.g.  user input w = ".123"
+            If txtEmitrAbgrClearance.Text.Length > 0 AndAlso txtEmitrAbgrClearance.Text(0) = "." Then ' e.g.  user input w = ".123"
                 txtEmitrAbgrClearance.Text = txtEmitrAbgrClearance.Text.Remove(0, 1)
             End If
 
-            While txtEmitrAbgrClearance.Text(0) = "0" AndAlso txtEmitrAbgrClearance.Text.Length > 1 'remove all leading zero
+            While txtEmitrAbgrClearance.Text.Length > 1 AndAlso txtEmitrAbgrClearance.Text(0) = "0" 'remove all leading zero
                 If txtEmitrAbgrClearance.Text(1) = "." Then Exit While 'Need this to avoid infinite loop.
                 txtEmitrAbgrClearance.Text = txtEmitrAbgrClearance.Text.Remove(0, 1) 'Remove first character
             End While
@@ -484,11 +484,11 @@ Partial Public Class frmMain
                 txtNumberOfSpans.Text = txtNumberOfSpans.Text.Remove(txtNumberOfSpans.Text.Length - 1, 1) 'Remove last character
             End If
 
-            If txtNumberOfSpans.Text(0) = "." Then ' e.g.  user input w = ".123"
+            If txtNumberOfSpans.Text.Length > 0 AndAlso txtNumberOfSpans.Text(0) = "." Then ' e.g.  user input w = ".123"
                 txtNumberOfSpans.Text = txtNumberOfSpans.Text.Remove(0, 1)
             End If
 
-            While txtNumberOfSpans.Text(0) = "0" AndAlso txtNumberOfSpans.Text.Length > 1 'remove all leading zero
+            While txtNumberOfSpans.Text.Length > 1 AndAlso txtNumberOfSpans.Text(0) = "0" 'remove all leading zero
                 If txtNumberOfSpans.Text(1) = "." Then Exit While 'Need this to avoid infinite loop.
                 txtNumberOfSpans.Text = txtNumberOfSpans.Text.Remove(0, 1) 'Remove first character
             End While
@@ -518,11 +518,11 @@ Partial Public Class frmMain
                 txtNumLinks.Text = txtNumLinks.Text.Remove(txtNumLinks.Text.Length - 1, 1) 'Remove last character
             End If
 
-            If txtNumLinks.Text(0) = "." Then ' e.g.  user input w = ".123"
+            If txtNumLinks.Text.Length > 0 AndAlso txtNumLinks.Text(0) = "." Then ' e.g.  user input w = ".123"
                 txtNumLinks.Text = txtNumLinks.Text.Remove(0, 1)
             End If
 
-            While txtNumLinks.Text(0) = "0" AndAlso txtNumLinks.Text.Length > 1 'remove all leading zero
+            While txtNumLinks.Text.Length > 1 AndAlso txtNumLinks.Text(0) = "0" 'remove all leading zero
                 If txtNumLinks.Text(1) = "." Then Exit While 'Need this to avoid infinite loop.
                 txtNumLinks.Text = txtNumLinks.Text.Remove(0, 1) 'Remove first character
             End While
@@ -550,11 +550,11 @@ Partial Public Class frmMain
                 txtNumNodes.Text = txtNumNodes.Text.Remove(txtNumNodes.Text.Length - 1, 1) 'Remove last character
             End If
 
-            If txtNumNodes.Text(0) = "." Then ' e.g.  user input w = ".123"
+            If txtNumNodes.Text.Length > 0 AndAlso txtNumNodes.Text(0) = "." Then ' e.g.  user input w = ".123"
                 txtNumNodes.Text = txtNumNodes.Text.Remove(0, 1)
             End If
 
-            While txtNumNodes.Text(0) = "0" AndAlso txtNumNodes.Text.Length > 1 'remove all leading zero
+            While txtNumNodes.Text.Length > 1 AndAlso txtNumNodes.Text(0) = "0" 'remove all leading zero
                 If txtNumNodes.Text(1) = "." Then Exit While 'Need this to avoid infinite loop.
                 txtNumNodes.Text = txtNumNodes.Text.Remove(0, 1) 'Remove first character
             End While

@@ -34,10 +34,27 @@ Public Class MainWindowTests
         Using form As frmMain = ShowMain()
             form.mnuWhatsThis_Item.PerformClick()
             Assert.True(form.TabControl1.ShowToolTips)
-            Assert.NotNull(form.toolTipContrlButtons.GetToolTip(form.btnExit))
+            Assert.Equal("Exit DorvaVel", form.toolTipContrlButtons.GetToolTip(form.btnExit))
             form.mnuWhatsThis_Item.PerformClick()
             Assert.False(form.TabControl1.ShowToolTips)
             Assert.Equal("", form.toolTipContrlButtons.GetToolTip(form.btnExit))
+        End Using
+    End Sub
+
+    <Fact>
+    Sub OutputAndChartsRefuseBeforeARunAndInputOpensTheInputTab()
+        Dim dir As String = NewWorkFolder()
+        AddProject(dir, "DrptubePrvEmitter", "alpha", Template("DrptubePrvEmitter", 6))
+        Using form As frmMain = ShowMain()
+            Using answerer As New DialogAnswerer()
+                form.btnOutputData_SystemsProjects.PerformClick()
+                form.btnOutputChart_SystemsProjects.PerformClick()
+                Assert.Equal({"Incomplete project", "Incomplete project"}, answerer.Captions)
+            End Using
+            Assert.Equal(0, form.TabControl1.SelectedIndex)
+            Assert.False(form.TabControl1.TabPages(2).Enabled)
+            form.btnInputData_SystemsProjects.PerformClick()
+            Assert.Equal(1, form.TabControl1.SelectedIndex)
         End Using
     End Sub
 

@@ -113,6 +113,13 @@ Public Class ProjectTests
             PressTab(form.txtTotalH)
             Assert.Equal("12.5", form.txtTotalH.Text)
 
+            form.txtLateralLength.Focus()
+            form.txtLateralLength.Text = ""
+            Type(form.txtLateralLength, ".")
+            Assert.Equal(".", form.txtLateralLength.Text)
+            PressTab(form.txtLateralLength)
+            Assert.Equal("", form.txtLateralLength.Text)
+
             form.txtNumLinks.Focus()
             form.txtNumLinks.SelectAll()
             Type(form.txtNumLinks, "1.5a")
@@ -147,6 +154,21 @@ Public Class ProjectTests
             Assert.Equal("alpha_Copy", form.lstProjectNames.SelectedItem)
             Assert.True(File.Exists(Path.Combine(ProjectDir(dir, "alpha_Copy"), "InputData_LinLat.Inp")))
             Assert.True(File.Exists(Path.Combine(ProjectDir(dir, "alpha_Copy"), "Charts", "chart.Png")))
+        End Using
+    End Sub
+
+    <Fact>
+    Sub CopyAfterTheLastProjectWasDeletedAndANewOneMadeSelectsTheCopy()
+        Dim dir As String = NewWorkFolder()
+        AddProject(dir, "DrptubePrvEmitter", "alpha", Template("DrptubePrvEmitter", 6))
+        Using form As frmMain = ShowMain()
+            Using answerer As New DialogAnswerer(DialogAnswerer.Press(DialogResult.Yes), DialogAnswerer.Press(DialogResult.Yes), DialogAnswerer.Enter("beta"),
+                                                 DialogAnswerer.Enter("6"), DialogAnswerer.Press(DialogResult.OK))
+                form.CutToolStripButton.PerformClick()
+                Assert.Equal({"Delete a project", "Projects folder", "New Project Name", "Number of Spans", "Current Project"}, answerer.Captions)
+            End Using
+            form.CopyToolStripButton.PerformClick()
+            Assert.Equal("beta_Copy", form.lstProjectNames.SelectedItem)
         End Using
     End Sub
 

@@ -33,6 +33,7 @@ Module HydrSimLaterals
     Private links As New List(Of Link)
     Private isPrv As Boolean
     Private totalHead, setPressure, margin, maxInletPressure, viscosity As Double
+    Private lateralDiameter, downstreamFlow As Double   ' the lateral at the junction being fed (mm, L/s)
 
     Function Main() As Integer
         Dim configuration As String() = File.ReadAllLines(Path.Combine("Projects", "LatHydrProjectConfiguration.Dat"))
@@ -101,6 +102,13 @@ Module HydrSimLaterals
     ''' <summary>Head lost from the junction to the emitter node, the velocity head there included.</summary>
     Private Function BranchLoss(emitter As Link, q As Double) As Double
         PipeFlow(emitter, q, emitter.Data(10), emitter.Data(11), emitter.Data(12))
+        If emitter.Data(11) <= 0 Then
+            ' No droptube: the emitter on the lateral loses (1 + Kbr) times the lateral's velocity
+            ' head at the junction, where the lateral carries this emitter's discharge too.
+            Dim lateral As New Link
+            PipeFlow(lateral, downstreamFlow + q, 0, lateralDiameter, 0)
+            Return (1 + emitter.Data(15)) * lateral.VelocityHead
+        End If
         Return emitter.VelocityHead + emitter.Friction + emitter.Local
     End Function
 
@@ -147,6 +155,7 @@ Module HydrSimLaterals
         Dim head As Double = distalHead, flow As Double = 0
         For row As Integer = ((links.Count - 1) \ 2) * 2 To 0 Step -2
             If row + 1 < links.Count Then
+                lateralDiameter = links(row).Data(8) : downstreamFlow = flow
                 Emit(links(row + 1), head)
                 flow += links(row + 1).Discharge
             End If
