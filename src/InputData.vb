@@ -146,7 +146,7 @@ Public Class InputData
 
         ' Lines are stored from slot 1, and this counter runs one ahead of the last line stored.
         intNumberOfRowsInDataTable_InpDat = 1
-        Dim objFileStreamReader_InpDat As StreamReader
+        Dim objFileStreamReader_InpDat As StreamReader = Nothing
         Dim objException_InpDat As Exception
 
         Dim intNumberOfLatPipeSegReNonTabData_InpDat As Integer, intNumberOfEmittersOnLatReNonTabData_InpDat As Integer
@@ -170,6 +170,7 @@ Public Class InputData
             Catch objException_InpDat
                 ' Any exception while reading, including a file longer than strArray_InpDat holds,
                 ' is reported as error 34.
+                If objFileStreamReader_InpDat IsNot Nothing Then objFileStreamReader_InpDat.Close()
                 intInpDataErrIndex_InpDat = 34
                 InpDatErrFuncsAccess(dblTotalHeadLateralInlet_Inp, dblSetPressureHeadPRV_Inp,
                  dblMinPreHeadMarginPRV_Inp, dblMaxPressureHeadPRV_Inp, dblWatTemperature_Inp, dblLateralLength_Inp,
@@ -248,14 +249,14 @@ Public Class InputData
     End Function
     ''' <summary>
     ''' Walks back from the slot after the last line read until a line with a digit is found. Blank
-    ''' lines and text-only lines at the end drop out of the row count.
+    ''' lines and text-only lines at the end drop out of the row count. A file with no digit gives 0.
     ''' </summary>
     Private Function intCalcActualNumberOfDatarows(ByVal strArray_InpDat As String()) As Integer
         Dim intRowIndex_Can As Integer = intNumberOfRowsInDataTable_InpDat
         ' A VB string comparison treats Nothing as equal to "", so the unfilled slot after the
         ' last line read is stepped over. OrElse then keeps blnIsBottomRowContainsData from being
         ' called on it.
-        While strArray_InpDat(intRowIndex_Can) = "" OrElse blnIsBottomRowContainsData(strArray_InpDat(intRowIndex_Can)) = False
+        While intRowIndex_Can > 0 AndAlso (strArray_InpDat(intRowIndex_Can) = "" OrElse blnIsBottomRowContainsData(strArray_InpDat(intRowIndex_Can)) = False)
 
             intRowIndex_Can -= 1
         End While
@@ -751,8 +752,9 @@ Public Class InputData
 
             If blnIsInpDatError_InpDat = False Then
                 Dim dblCurrentDigitsString_Vcd As Double
-                ' TryParse uses the current culture. When the text does not parse, the result is
-                ' 0, and that 0 is what the range check sees.
+                ' TryParse uses the current culture, which frmMain_Load sets to the invariant one.
+                ' When the text does not parse, the result is 0, and that 0 is what the range
+                ' check sees.
                 Double.TryParse(strDigitString_InpDat, dblCurrentDigitsString_Vcd)
                 If blnIsVarInt_InpDat = True Then
 
@@ -932,7 +934,7 @@ Public Class InputData
                     blnIsInpDatError_Ide = True
                 End If
 
-            ElseIf (strSystemConfigOption_InpPub = "Droptube-Emitter" OrElse strSystemConfigOption_InpPub = "Emitter-On-Lateral") AndAlso intRowIndex_InpDat = 16 Then
+            ElseIf strSystemConfigOption_InpPub = "Droptube-Emitter" AndAlso intRowIndex_InpDat = 16 OrElse strSystemConfigOption_InpPub = "Emitter-On-Lateral" AndAlso intRowIndex_InpDat = 14 Then
 
                 If intNumberOfLatPipeSegments_Inp_Ide <> intNumberOfLinks_Inp_Ide * 0.5 Then
                     intInpDataErrIndex_InpDat = 51
@@ -950,7 +952,7 @@ Public Class InputData
                     blnIsInpDatError_Ide = True
                 End If
 
-            ElseIf (strSystemConfigOption_InpPub = "Droptube-Emitter" OrElse strSystemConfigOption_InpPub = "Emitter-On-Lateral") AndAlso intRowIndex_InpDat = 17 Then
+            ElseIf strSystemConfigOption_InpPub = "Droptube-Emitter" AndAlso intRowIndex_InpDat = 17 OrElse strSystemConfigOption_InpPub = "Emitter-On-Lateral" AndAlso intRowIndex_InpDat = 15 Then
 
                 If intNumberOfEmittersOnLat_Inp_Ide > intNumberOfLatPipeSegments_Inp_Ide Then
                     intInpDataErrIndex_InpDat = 50

@@ -498,7 +498,7 @@ Partial Public Class frmMain
 
     '*******************************************************************************************
     ' 3 - For each Column with an index of 3 or greater (i.e strictly for data input),
-    ' add the following event procedures to delete leading zeros, leading dots (.), if any from the text
+    ' add the following event procedures to delete leading zeros, put a zero before a leading dot (.)
     ' and to restore the value the cell had on entry if the text is left empty.
     '*******************************************************************************************
 
@@ -508,11 +508,13 @@ Partial Public Class frmMain
       With CType(e.Control, TextBox)
         ' a) ADD the TextBox Control's Enter event procedure to obtain the current Text
         '-----------------------------------------------------------------------------
+        RemoveHandler .Enter, AddressOf dblInputColumnDgv_Enter
         AddHandler .Enter, AddressOf dblInputColumnDgv_Enter
 
         ' b) ADD the Texbox Control's PreviewKeydown event procedure - This is the MODIFIED
         '    TextBox_KeyDown event procedure which prevents backspace-ing a zero '0.' or a '.'
         '---------------------------------------------------------------------------------
+        RemoveHandler .PreviewKeyDown, AddressOf dblInputColumnDgv_PreviewKeydown
         AddHandler .PreviewKeyDown, AddressOf dblInputColumnDgv_PreviewKeydown
       End With
 
@@ -552,9 +554,9 @@ Partial Public Class frmMain
 
     ' The work around here is to focus on the current text before the user clicks in the TextBox.
     ' This would enable this event handler to know when the user as changed the text and is attempting
-    ' to leave (exit) the TextBox. At this point, this event handler deletes the following in the
-    ' text, if any Leading digits (Zeros) and Leading dot as follows:
-    ' (E.g 001235.78, 1235.78, .78, 0.78 1235.78 become 1235.78).
+    ' to leave (exit) the TextBox. At this point, this event handler deletes the leading digits
+    ' (Zeros), if any, and puts a zero before a leading dot as follows:
+    ' (E.g 001235.78 becomes 1235.78, and .78 becomes 0.78).
 
     If e.KeyData = Keys.Tab _
         OrElse e.KeyCode = Keys.Tab AndAlso e.Modifiers = Keys.Shift _
@@ -588,10 +590,10 @@ Partial Public Class frmMain
 
 
       '**************************************************************************************
-      ' b) or strip-off leading decimal point, if any (E.g ".0" )
+      ' b) or put a zero in front of a leading decimal point, if any (E.g ".5" becomes "0.5")
 
       If txtBoxX.Text(0) = "." Then
-        txtBoxX.Text = txtBoxX.Text.Remove(0, 1)
+        txtBoxX.Text = txtBoxX.Text.Insert(0, "0")
       End If
 
       '**************************************************************************************
@@ -755,6 +757,7 @@ Partial Public Class frmMain
         ' intNumberOfDecPt value by +1 since it was a decimal point
         ' in case the user attempts to enter more than one decimal point
         ' in the text.
+        If e.KeyChar = "." AndAlso CType(sender, TextBox).SelectedText.Contains(".") Then intNumberOfDecPtDgv = 0
         If e.KeyChar = "." Then intNumberOfDecPtDgv += 1
         ' Prevent or ignore the second '.' symbol
         If e.KeyChar = "." AndAlso intNumberOfDecPtDgv > 1 Then
@@ -851,8 +854,9 @@ Partial Public Class frmMain
       Case MouseButtons.Left
 
         ' 5 - Process the datagridview table in the previous cell prior to the user leaving
-        '     that column, as it could have been empty (i.e. no data cell)
-        If dgvInputDataTable.Rows(dgvRowIndex_Prev).Cells(dgvColIndex_Prev).Value.ToString = "" Then
+        '     that column, as it could have been empty (i.e. no data cell). A previous row
+        '     clicked in a longer table of another project is no longer there.
+        If dgvRowIndex_Prev < dgvInputDataTable.Rows.Count AndAlso Convert.ToString(dgvInputDataTable.Rows(dgvRowIndex_Prev).Cells(dgvColIndex_Prev).Value) = "" Then
 
           ' Assign the previous value to the empty cell
           Dim dblEmptyCellValue As Double
@@ -1070,8 +1074,8 @@ Partial Public Class frmMain
       Catch ex As Exception
         ' Do Nothing
       End Try
-      ' Renaming is done as a copy followed by a delete. Only the top-level files and the files in
-      ' Charts reach the new folder, and any other subfolder is removed with the old folder.
+      ' Renaming is done as a copy followed by a delete. The top-level files and every subfolder
+      ' reach the new folder before the old folder is removed.
       If Not blnExists Then
         strCurrentProjFolderPath = strSystemConfigLevelPath & strCurrentProjectName
         strCurrentChartsFolderPath = strSystemConfigLevelPath & strCurrentProjectName &
@@ -1097,6 +1101,8 @@ Partial Public Class frmMain
           If Not Directory.Exists(entryCopyDir) Then
             File.Copy(entryCopyDir, strNewCopyProjFolderPath & "\" & Path.GetFileName(entryCopyDir),
                       True)
+          Else
+            My.Computer.FileSystem.CopyDirectory(entryCopyDir, strNewCopyProjFolderPath & "\" & Path.GetFileName(entryCopyDir), True)
           End If
         Next entryCopyDir
         ' Delete the current project folder

@@ -68,6 +68,10 @@ Partial Public Class frmMain
     ''' </summary>
     Private Sub frmMain_Load() Handles MyBase.Load
 
+        ' The data files, the .Dat file and the key filters all take a point as the decimal mark,
+        ' so numbers are read and written in the invariant culture whatever the user's settings.
+        Threading.Thread.CurrentThread.CurrentCulture = Globalization.CultureInfo.InvariantCulture
+
         ' SET THE SHOWING TOOL TIPS PROPERTY TO FALSE
         TabControl1.ShowToolTips = False
 
@@ -260,8 +264,8 @@ Partial Public Class frmMain
 
     Private Sub lstProjectNames_SelectedIndexChanged(ByVal sender As Object, ByVal e As EventArgs) Handles lstProjectNames.SelectedIndexChanged
 
-        ' Mono clears the selection of a sorted list when an item is added, and raises this event
-        ' with nothing selected; the current project name stays as it was.
+        ' Clearing the list, and on Mono adding an item to a sorted list, raises this event with
+        ' nothing selected; the current project name stays as it was.
         If lstProjectNames.SelectedItem Is Nothing Then Exit Sub
         ' ASSIGN PROJECTNAME LISTBOX SELECTEDITEM TO THE CURRENTPROJECTNAME VARIABLE
         strCurrentProjectName = lstProjectNames.SelectedItem.ToString

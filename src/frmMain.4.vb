@@ -221,12 +221,11 @@ Partial Public Class frmMain
                     Case Is < 9, 10, 11
                         strTabData(nNdTbRw, nClmn) = dblTabularDataArray(nNdTbRw, nClmn).ToString
                     Case 9, 12
-                        ' "N" formats include group separators and follow the current culture. For
-                        ' example, 1234.5 with "N5" becomes "1,234.50000" under en-US, unlike the
-                        ' "F6" text written to the .Inp file.
-                        strTabData(nNdTbRw, nClmn) = dblTabularDataArray(nNdTbRw, nClmn).ToString("N9")
+                        ' Fixed-point formats, as in the .Inp file, so no group separator enters
+                        ' the values.
+                        strTabData(nNdTbRw, nClmn) = dblTabularDataArray(nNdTbRw, nClmn).ToString("F9")
                     Case Is >= 13
-                        strTabData(nNdTbRw, nClmn) = dblTabularDataArray(nNdTbRw, nClmn).ToString("N5")
+                        strTabData(nNdTbRw, nClmn) = dblTabularDataArray(nNdTbRw, nClmn).ToString("F5")
                 End Select
 
             Next
@@ -404,10 +403,10 @@ Partial Public Class frmMain
                     Call BtnSystemsProjects_Inp_Click()
                 End Try
             End If
-        ElseIf (intTextBoxDataID <> 0 OrElse Not (blnTabDataNumFormatValid)) Then
-            ' Reached when a text box value or a table cell failed. When only a text box failed,
-            ' the .Inp was never rewritten, so this step just puts back identical content and
-            ' removes the backup.
+        ElseIf blnIsInpDatFExists AndAlso (intTextBoxDataID <> 0 OrElse Not (blnTabDataNumFormatValid)) Then
+            ' Reached when a text box value or a table cell failed and the backup was made. When
+            ' only a text box failed, the .Inp was never rewritten, so this step just puts back
+            ' identical content and removes the backup.
             My.Computer.FileSystem.DeleteFile(strCurrentProjectPath & "\InputData_LinLat.Inp")
             My.Computer.FileSystem.CopyFile(strCurrentProjectPath & "\InputData_LinLat_Copy.Inp", strCurrentProjectPath _
                                             & "\InputData_LinLat.Inp", True)

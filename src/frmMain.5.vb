@@ -214,6 +214,7 @@ Partial Public Class frmMain
 
                     MessageBox.Show("Invalid numeric format at row #" & intDataRowIndex_Tdr.ToString & " Column #" & intActualNumOfDataColumns_Tdr.ToString & " of the 'InpuData_LinLat' file ", "Error reading data from input file", MessageBoxButtons.OK, MessageBoxIcon.Information)
                     blnstrContainsNumericalVal_Tdr = False
+                    Exit Do
 
                 End Try
 

@@ -321,10 +321,10 @@ Partial Public Class frmMain
                 If txtTotalH.Text(txtTotalH.Text.Length - 1) = "." Then
                     txtTotalH.Text = txtTotalH.Text.Remove(txtTotalH.Text.Length - 1, 1)
                 End If
-                ' The length check covers the case where the line above left nothing. A leading
-                ' point is dropped, so ".5" becomes "5".
+                ' The length check covers the case where the line above left nothing. A zero goes
+                ' in front of a leading point, so ".5" becomes "0.5".
                 If txtTotalH.Text.Length > 0 AndAlso txtTotalH.Text(0) = "." Then
-                    txtTotalH.Text = txtTotalH.Text.Remove(0, 1)
+                    txtTotalH.Text = txtTotalH.Text.Insert(0, "0")
                 End If
                 ' Leading zeros are stripped one at a time, keeping the last digit and any zero
                 ' that comes straight before the point. "007" becomes "7", "00.5" becomes "0.5",
@@ -401,7 +401,7 @@ Partial Public Class frmMain
                     txtPrvSetPressure.Text = txtPrvSetPressure.Text.Remove(txtPrvSetPressure.Text.Length - 1, 1)
                 End If
                 If txtPrvSetPressure.Text.Length > 0 AndAlso txtPrvSetPressure.Text(0) = "." Then
-                    txtPrvSetPressure.Text = txtPrvSetPressure.Text.Remove(0, 1)
+                    txtPrvSetPressure.Text = txtPrvSetPressure.Text.Insert(0, "0")
                 End If
                 Do While txtPrvSetPressure.Text.Length > 1 AndAlso txtPrvSetPressure.Text(0) = "0"
                     If txtPrvSetPressure.Text(1) = "." Then
@@ -470,7 +470,7 @@ Partial Public Class frmMain
                     txtPrvMinPresMargin.Text = txtPrvMinPresMargin.Text.Remove(txtPrvMinPresMargin.Text.Length - 1, 1)
                 End If
                 If txtPrvMinPresMargin.Text.Length > 0 AndAlso txtPrvMinPresMargin.Text(0) = "." Then
-                    txtPrvMinPresMargin.Text = txtPrvMinPresMargin.Text.Remove(0, 1)
+                    txtPrvMinPresMargin.Text = txtPrvMinPresMargin.Text.Insert(0, "0")
                 End If
                 Do While txtPrvMinPresMargin.Text.Length > 1 AndAlso txtPrvMinPresMargin.Text(0) = "0"
                     If txtPrvMinPresMargin.Text(1) = "." Then

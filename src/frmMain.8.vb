@@ -51,9 +51,9 @@ Partial Public Class frmMain
                 txtPrvMaxInletPres.Text = txtPrvMaxInletPres.Text.Remove(txtPrvMaxInletPres.Text.Length - 1, 1) 'Remove last character
             End If
 
-            ' Only one character is removed, so ".123" becomes "123" and "..5" becomes ".5".
+            ' A zero goes in front of a leading point, so ".123" becomes "0.123".
             If txtPrvMaxInletPres.Text.Length > 0 AndAlso txtPrvMaxInletPres.Text(0) = "." Then ' e.g.  user input w = ".123"
-                txtPrvMaxInletPres.Text = txtPrvMaxInletPres.Text.Remove(0, 1)
+                txtPrvMaxInletPres.Text = txtPrvMaxInletPres.Text.Insert(0, "0")
             End If
 
             ' The length test keeps a lone zero, so "000" ends as "0" and "0070" ends as "70".
@@ -114,7 +114,7 @@ Partial Public Class frmMain
             End If
 
             If txtWatTemp.Text.Length > 0 AndAlso txtWatTemp.Text(0) = "." Then ' e.g.  user input w = ".123"
-                txtWatTemp.Text = txtWatTemp.Text.Remove(0, 1)
+                txtWatTemp.Text = txtWatTemp.Text.Insert(0, "0")
             End If
 
             While txtWatTemp.Text.Length > 1 AndAlso txtWatTemp.Text(0) = "0" 'remove all leading zero
@@ -135,7 +135,7 @@ Partial Public Class frmMain
 
             If txtWatTemp.Text.Contains(".") Then intDecPtLoc = txtWatTemp.Text.IndexOf(".") Else intDecPtLoc = 0 : intNumberOfDecPt = 0
             If e.KeyData = Keys.Delete AndAlso intDecPtLoc = tabColumn Then intNumberOfDecPt = 0
-            If e.KeyData = Keys.Back AndAlso intDecPtLoc = tabColumn + 1 Then intNumberOfDecPt = 0
+            If e.KeyData = Keys.Back AndAlso intDecPtLoc + 1 = tabColumn Then intNumberOfDecPt = 0
             e.IsInputKey = True 'Not sure why i need this.
 
         End If
@@ -160,7 +160,7 @@ Partial Public Class frmMain
             End If
 
             If txtLateralLength.Text.Length > 0 AndAlso txtLateralLength.Text(0) = "." Then ' e.g.  user input w = ".123"
-                txtLateralLength.Text = txtLateralLength.Text.Remove(0, 1)
+                txtLateralLength.Text = txtLateralLength.Text.Insert(0, "0")
             End If
 
             While txtLateralLength.Text.Length > 1 AndAlso txtLateralLength.Text(0) = "0" 'remove all leading zero
@@ -181,7 +181,7 @@ Partial Public Class frmMain
 
             If txtLateralLength.Text.Contains(".") Then intDecPtLoc = txtLateralLength.Text.IndexOf(".") Else intDecPtLoc = 0 : intNumberOfDecPt = 0
             If e.KeyData = Keys.Delete AndAlso intDecPtLoc = tabColumn Then intNumberOfDecPt = 0
-            If e.KeyData = Keys.Back AndAlso intDecPtLoc = tabColumn + 1 Then intNumberOfDecPt = 0
+            If e.KeyData = Keys.Back AndAlso intDecPtLoc + 1 = tabColumn Then intNumberOfDecPt = 0
             e.IsInputKey = True 'Not sure why i need this.
 
         End If
@@ -206,7 +206,7 @@ Partial Public Class frmMain
             End If
 
             If txtLateralDiameter.Text.Length > 0 AndAlso txtLateralDiameter.Text(0) = "." Then ' e.g.  user input w = ".123"
-                txtLateralDiameter.Text = txtLateralDiameter.Text.Remove(0, 1)
+                txtLateralDiameter.Text = txtLateralDiameter.Text.Insert(0, "0")
             End If
 
             While txtLateralDiameter.Text.Length > 1 AndAlso txtLateralDiameter.Text(0) = "0" 'remove all leading zero
@@ -227,7 +227,7 @@ Partial Public Class frmMain
 
             If txtLateralDiameter.Text.Contains(".") Then intDecPtLoc = txtLateralDiameter.Text.IndexOf(".") Else intDecPtLoc = 0 : intNumberOfDecPt = 0
             If e.KeyData = Keys.Delete AndAlso intDecPtLoc = tabColumn Then intNumberOfDecPt = 0
-            If e.KeyData = Keys.Back AndAlso intDecPtLoc = tabColumn + 1 Then intNumberOfDecPt = 0
+            If e.KeyData = Keys.Back AndAlso intDecPtLoc + 1 = tabColumn Then intNumberOfDecPt = 0
             e.IsInputKey = True 'Not sure why i need this.
 
         End If
@@ -252,7 +252,7 @@ Partial Public Class frmMain
             End If
 
             If txtSpanLength.Text.Length > 0 AndAlso txtSpanLength.Text(0) = "." Then ' e.g.  user input w = ".123"
-                txtSpanLength.Text = txtSpanLength.Text.Remove(0, 1)
+                txtSpanLength.Text = txtSpanLength.Text.Insert(0, "0")
             End If
 
             While txtSpanLength.Text.Length > 1 AndAlso txtSpanLength.Text(0) = "0" 'remove all leading zero
@@ -273,7 +273,7 @@ Partial Public Class frmMain
 
             If txtSpanLength.Text.Contains(".") Then intDecPtLoc = txtSpanLength.Text.IndexOf(".") Else intDecPtLoc = 0 : intNumberOfDecPt = 0
             If e.KeyData = Keys.Delete AndAlso intDecPtLoc = tabColumn Then intNumberOfDecPt = 0
-            If e.KeyData = Keys.Back AndAlso intDecPtLoc = tabColumn + 1 Then intNumberOfDecPt = 0
+            If e.KeyData = Keys.Back AndAlso intDecPtLoc + 1 = tabColumn Then intNumberOfDecPt = 0
             e.IsInputKey = True 'Not sure why i need this.
 
         End If
@@ -299,7 +299,7 @@ Partial Public Class frmMain
             End If
 
             If txtSpanAlt.Text.Length > 0 AndAlso txtSpanAlt.Text(0) = "." Then ' e.g.  user input w = ".123"
-                txtSpanAlt.Text = txtSpanAlt.Text.Remove(0, 1)
+                txtSpanAlt.Text = txtSpanAlt.Text.Insert(0, "0")
             End If
 
             While txtSpanAlt.Text.Length > 1 AndAlso txtSpanAlt.Text(0) = "0" 'remove all leading zero
@@ -320,7 +320,7 @@ Partial Public Class frmMain
 
             If txtSpanAlt.Text.Contains(".") Then intDecPtLoc = txtSpanAlt.Text.IndexOf(".") Else intDecPtLoc = 0 : intNumberOfDecPt = 0
             If e.KeyData = Keys.Delete AndAlso intDecPtLoc = tabColumn Then intNumberOfDecPt = 0
-            If e.KeyData = Keys.Back AndAlso intDecPtLoc = tabColumn + 1 Then intNumberOfDecPt = 0
+            If e.KeyData = Keys.Back AndAlso intDecPtLoc + 1 = tabColumn Then intNumberOfDecPt = 0
             e.IsInputKey = True 'Not sure why i need this.
 
         End If
@@ -345,7 +345,7 @@ Partial Public Class frmMain
             End If
 
             If txtSuppTowrHeight.Text.Length > 0 AndAlso txtSuppTowrHeight.Text(0) = "." Then ' e.g.  user input w = ".123"
-                txtSuppTowrHeight.Text = txtSuppTowrHeight.Text.Remove(0, 1)
+                txtSuppTowrHeight.Text = txtSuppTowrHeight.Text.Insert(0, "0")
             End If
 
             While txtSuppTowrHeight.Text.Length > 1 AndAlso txtSuppTowrHeight.Text(0) = "0" 'remove all leading zero
@@ -366,7 +366,7 @@ Partial Public Class frmMain
 
             If txtSuppTowrHeight.Text.Contains(".") Then intDecPtLoc = txtSuppTowrHeight.Text.IndexOf(".") Else intDecPtLoc = 0 : intNumberOfDecPt = 0
             If e.KeyData = Keys.Delete AndAlso intDecPtLoc = tabColumn Then intNumberOfDecPt = 0
-            If e.KeyData = Keys.Back AndAlso intDecPtLoc = tabColumn + 1 Then intNumberOfDecPt = 0
+            If e.KeyData = Keys.Back AndAlso intDecPtLoc + 1 = tabColumn Then intNumberOfDecPt = 0
             e.IsInputKey = True 'Not sure why i need this.
 
         End If
@@ -391,7 +391,7 @@ Partial Public Class frmMain
             End If
 
             If txtAvDrptubLength.Text.Length > 0 AndAlso txtAvDrptubLength.Text(0) = "." Then ' e.g.  user input w = ".123"
-                txtAvDrptubLength.Text = txtAvDrptubLength.Text.Remove(0, 1)
+                txtAvDrptubLength.Text = txtAvDrptubLength.Text.Insert(0, "0")
             End If
 
             While txtAvDrptubLength.Text.Length > 1 AndAlso txtAvDrptubLength.Text(0) = "0" 'remove all leading zero
@@ -412,7 +412,7 @@ Partial Public Class frmMain
 
             If txtAvDrptubLength.Text.Contains(".") Then intDecPtLoc = txtAvDrptubLength.Text.IndexOf(".") Else intDecPtLoc = 0 : intNumberOfDecPt = 0
             If e.KeyData = Keys.Delete AndAlso intDecPtLoc = tabColumn Then intNumberOfDecPt = 0
-            If e.KeyData = Keys.Back AndAlso intDecPtLoc = tabColumn + 1 Then intNumberOfDecPt = 0
+            If e.KeyData = Keys.Back AndAlso intDecPtLoc + 1 = tabColumn Then intNumberOfDecPt = 0
             e.IsInputKey = True 'Not sure why i need this.
 
         End If
@@ -437,7 +437,7 @@ Partial Public Class frmMain
             End If
 
             If txtEmitrAbgrClearance.Text.Length > 0 AndAlso txtEmitrAbgrClearance.Text(0) = "." Then ' e.g.  user input w = ".123"
-                txtEmitrAbgrClearance.Text = txtEmitrAbgrClearance.Text.Remove(0, 1)
+                txtEmitrAbgrClearance.Text = txtEmitrAbgrClearance.Text.Insert(0, "0")
             End If
 
             While txtEmitrAbgrClearance.Text.Length > 1 AndAlso txtEmitrAbgrClearance.Text(0) = "0" 'remove all leading zero
@@ -458,7 +458,7 @@ Partial Public Class frmMain
 
             If txtEmitrAbgrClearance.Text.Contains(".") Then intDecPtLoc = txtEmitrAbgrClearance.Text.IndexOf(".") Else intDecPtLoc = 0 : intNumberOfDecPt = 0
             If e.KeyData = Keys.Delete AndAlso intDecPtLoc = tabColumn Then intNumberOfDecPt = 0
-            If e.KeyData = Keys.Back AndAlso intDecPtLoc = tabColumn + 1 Then intNumberOfDecPt = 0
+            If e.KeyData = Keys.Back AndAlso intDecPtLoc + 1 = tabColumn Then intNumberOfDecPt = 0
             e.IsInputKey = True 'Not sure why i need this.
 
         End If

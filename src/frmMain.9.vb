@@ -82,6 +82,8 @@ Partial Public Class frmMain
         If e.KeyChar = "." Then
             ' One counter serves every decimal box, and the Enter handlers set it from the current
             ' text of the box being entered.
+            ' A point in the selected text is replaced by the typed one, so it no longer counts.
+            If txtTotalH.SelectedText.Contains(".") Then intNumberOfDecPt = 0
             intNumberOfDecPt += 1
         End If
 
@@ -101,6 +103,7 @@ Partial Public Class frmMain
         End If
 
         If e.KeyChar = "." Then
+            If txtPrvSetPressure.SelectedText.Contains(".") Then intNumberOfDecPt = 0
             intNumberOfDecPt += 1
         End If
         If e.KeyChar = "." AndAlso intNumberOfDecPt > 1 Then
@@ -117,6 +120,7 @@ Partial Public Class frmMain
         End If
 
         If e.KeyChar = "." Then
+            If txtPrvMinPresMargin.SelectedText.Contains(".") Then intNumberOfDecPt = 0
             intNumberOfDecPt += 1
         End If
         If e.KeyChar = "." AndAlso intNumberOfDecPt > 1 Then
@@ -133,6 +137,7 @@ Partial Public Class frmMain
         End If
 
         If e.KeyChar = "." Then
+            If txtPrvMaxInletPres.SelectedText.Contains(".") Then intNumberOfDecPt = 0
             intNumberOfDecPt += 1
         End If
         If e.KeyChar = "." AndAlso intNumberOfDecPt > 1 Then
@@ -149,6 +154,7 @@ Partial Public Class frmMain
         End If
 
         If e.KeyChar = "." Then
+            If txtWatTemp.SelectedText.Contains(".") Then intNumberOfDecPt = 0
             intNumberOfDecPt += 1
         End If
         If e.KeyChar = "." AndAlso intNumberOfDecPt > 1 Then
@@ -168,6 +174,7 @@ Partial Public Class frmMain
             If Not e.KeyChar = "." AndAlso Not e.KeyChar = ChrW(Keys.Back) AndAlso Not e.KeyChar = "127" AndAlso Not e.KeyChar = "11" Then e.Handled = True
         End If
 
+        If e.KeyChar = "." AndAlso CType(sender, TextBox).SelectedText.Contains(".") Then intNumberOfDecPt = 0
         If e.KeyChar = "." Then intNumberOfDecPt += 1
         If e.KeyChar = "." AndAlso intNumberOfDecPt > 1 Then
             e.Handled = True

@@ -3,6 +3,7 @@ Imports System.Reflection
 ''' <summary>
 ''' Raises on a control the events that a key press raises: PreviewKeyDown, then KeyPress, which
 ''' may drop the character; a kept character is then put into the text box as typing puts it.
+''' A click on a grid cell makes it current and raises MouseClick.
 ''' </summary>
 Friend Module Keyboard
 
@@ -18,6 +19,11 @@ Friend Module Keyboard
 
     Sub PressTab(box As TextBox)
         Raise(box, "OnPreviewKeyDown", New PreviewKeyDownEventArgs(Keys.Tab))
+    End Sub
+
+    Sub Click(grid As DataGridView, row As Integer, column As Integer)
+        grid.CurrentCell = grid.Rows(row).Cells(column)
+        Raise(grid, "OnMouseClick", New MouseEventArgs(MouseButtons.Left, 1, 0, 0, 0))
     End Sub
 
     Private Sub Raise(control As Control, method As String, e As EventArgs)

@@ -67,6 +67,18 @@ Public Class ProjectTests
             Assert.Equal(1.0, CDbl(form.dgvInputDataTable.Rows(95).Cells(17).Value))
             Assert.Equal(120.0, CDbl(form.dgvInputDataTable.Rows(95).Cells(5).Value))
         End Using
+
+        Dim culture As Globalization.CultureInfo = Threading.Thread.CurrentThread.CurrentCulture
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("de-DE")
+        Try
+            Using form As frmMain = ShowMain(), answerer As New DialogAnswerer()
+                form.btnInputData_SystemsProjects.PerformClick()
+                Assert.Empty(answerer.Captions)
+                Assert.Equal(168.3, CDbl(form.txtLateralDiameter.Text))
+            End Using
+        Finally
+            Threading.Thread.CurrentThread.CurrentCulture = culture
+        End Try
     End Sub
 
     <Fact>
@@ -96,6 +108,14 @@ Public Class ProjectTests
             Assert.False(form.TabControl1.TabPages(1).Enabled)
             Assert.True(form.lstProjectNames.Visible)
             Assert.Equal("alpha", form.lstProjectNames.SelectedItem)
+
+            File.WriteAllText(Path.Combine(ProjectDir(dir, "alpha"), "InputData_LinLat.Inp"), "")
+            Using answerer As New DialogAnswerer()
+                form.btnInputData_SystemsProjects.PerformClick()
+                Assert.Single(answerer.Captions)
+            End Using
+            Assert.Equal(0, form.TabControl1.SelectedIndex)
+            Assert.True(form.lstProjectNames.Visible)
         End Using
     End Sub
 
@@ -112,6 +132,10 @@ Public Class ProjectTests
             Assert.Equal("0012.5", form.txtTotalH.Text)
             PressTab(form.txtTotalH)
             Assert.Equal("12.5", form.txtTotalH.Text)
+            form.txtTotalH.SelectAll()
+            Type(form.txtTotalH, ".5")
+            PressTab(form.txtTotalH)
+            Assert.Equal("0.5", form.txtTotalH.Text)
 
             form.txtLateralLength.Focus()
             form.txtLateralLength.Text = ""
@@ -135,11 +159,32 @@ Public Class ProjectTests
             Assert.Equal("007.5", cell.Text)
             PressTab(cell)
             Assert.Equal("7.5", cell.Text)
+            cell.SelectAll()
+            Type(cell, ".05")
+            PressTab(cell)
+            Assert.Equal("0.05", cell.Text)
 
             cell.Text = ""
             form.btnSimulation.Focus()
             Assert.False(form.dgvInputDataTable.IsCurrentCellInEditMode)
             Assert.Equal(2.5, CDbl(form.dgvInputDataTable.Rows(0).Cells(3).Value))
+        End Using
+    End Sub
+
+    <Fact>
+    Sub ClickingACellAfterALongerTableOfAnotherProject()
+        Dim dir As String = NewWorkFolder()
+        AddProject(dir, "DrptubePrvEmitter", "alpha", Template("DrptubePrvEmitter", 6))
+        AddProject(dir, "DrptubePrvEmitter", "beta", Template("DrptubePrvEmitter", 12))
+        Using form As frmMain = ShowMain()
+            form.lstProjectNames.SelectedItem = "beta"
+            form.btnInputData_SystemsProjects.PerformClick()
+            Click(form.dgvInputDataTable, 150, 4)
+            form.btnSystemsProjects_Inp.PerformClick()
+            form.lstProjectNames.SelectedItem = "alpha"
+            form.btnInputData_SystemsProjects.PerformClick()
+            Click(form.dgvInputDataTable, 3, 4)
+            Assert.Equal(5.0, CDbl(form.dgvInputDataTable.Rows(3).Cells(4).Value))
         End Using
     End Sub
 
@@ -177,6 +222,8 @@ Public Class ProjectTests
         Dim dir As String = NewWorkFolder()
         AddProject(dir, "DrptubePrvEmitter", "alpha", Template("DrptubePrvEmitter", 6))
         AddProject(dir, "DrptubePrvEmitter", "beta", Nothing)
+        Directory.CreateDirectory(Path.Combine(ProjectDir(dir, "alpha"), "Notes"))
+        File.WriteAllText(Path.Combine(ProjectDir(dir, "alpha"), "Notes", "note.txt"), "note")
         Using form As frmMain = ShowMain()
             Using answerer As New DialogAnswerer(DialogAnswerer.Enter("beta"), DialogAnswerer.Press(DialogResult.OK))
                 form.RenameToolStripButton.PerformClick()
@@ -190,6 +237,7 @@ Public Class ProjectTests
             Assert.Equal("gamma", form.lstProjectNames.SelectedItem)
             Assert.False(Directory.Exists(ProjectDir(dir, "alpha")))
             Assert.True(File.Exists(Path.Combine(ProjectDir(dir, "gamma"), "InputData_LinLat.Inp")))
+            Assert.True(File.Exists(Path.Combine(ProjectDir(dir, "gamma"), "Notes", "note.txt")))
         End Using
     End Sub
 

@@ -73,6 +73,14 @@ Public Class SimulationTests
             End Using
             Assert.False(File.Exists(Path.Combine(Path.GetDirectoryName(input), "OutputData_LinLat.Out")))
             Assert.Equal(1, form.TabControl1.SelectedIndex)
+
+            File.Delete(input)
+            form.txtTotalH.Text = ""
+            Using answerer As New DialogAnswerer()
+                form.btnSimulation.PerformClick()
+                Assert.Equal({"Error - Nontabular data", "File Not found"}, answerer.Captions)
+            End Using
+            Assert.Equal(0, form.TabControl1.SelectedIndex)
         End Using
     End Sub
 
