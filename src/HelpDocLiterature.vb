@@ -10,40 +10,40 @@ Public Class HelpDocLiterature
                            ByRef intLiteratureIndex_Hil As Integer)
 
         If blnViweManual_Hil Then
-            OpenMicrosoftWord(strHelpLevelPath_Hil & "\UserManual.Pdf")
+            OpenPdfDocument(strHelpLevelPath_Hil & "\UserManual.Pdf")
             blnViweManual_Hil = False
         ElseIf blnViweChapters_Hil Then
             ' An index outside 1 to 6 opens nothing, yet the flag and index are still reset below.
             Select Case intChapterIndex_Hil
                 Case 1
-                    OpenMicrosoftWord(strHelpLevelPath_Hil & "\Chapter_1.Pdf")
+                    OpenPdfDocument(strHelpLevelPath_Hil & "\Chapter_1.Pdf")
                 Case 2
-                    OpenMicrosoftWord(strHelpLevelPath_Hil & "\Chapter_2.Pdf")
+                    OpenPdfDocument(strHelpLevelPath_Hil & "\Chapter_2.Pdf")
                 Case 3
-                    OpenMicrosoftWord(strHelpLevelPath_Hil & "\Chapter_3.Pdf")
+                    OpenPdfDocument(strHelpLevelPath_Hil & "\Chapter_3.Pdf")
                 Case 4
-                    OpenMicrosoftWord(strHelpLevelPath_Hil & "\Chapter_4.Pdf")
+                    OpenPdfDocument(strHelpLevelPath_Hil & "\Chapter_4.Pdf")
                 Case 5
-                    OpenMicrosoftWord(strHelpLevelPath_Hil & "\Chapter_5.Pdf")
+                    OpenPdfDocument(strHelpLevelPath_Hil & "\Chapter_5.Pdf")
                 Case 6
-                    OpenMicrosoftWord(strHelpLevelPath_Hil & "\Chapter_6.Pdf")
+                    OpenPdfDocument(strHelpLevelPath_Hil & "\Chapter_6.Pdf")
             End Select
             intChapterIndex_Hil = 0
             blnViweChapters_Hil = False
         ElseIf blnViewLiterature_Hil Then
             Select Case intLiteratureIndex_Hil
                 Case 1
-                    OpenMicrosoftWord(strHelpLevelPath_Hil & "\HydraulicsOfLinearMoveSystems_I.Pdf")
+                    OpenPdfDocument(strHelpLevelPath_Hil & "\HydraulicsOfLinearMoveSystems_I.Pdf")
                 Case 2
-                    OpenMicrosoftWord(strHelpLevelPath_Hil & "\HydraulicsOfLinearMoveSystems_II.Pdf")
+                    OpenPdfDocument(strHelpLevelPath_Hil & "\HydraulicsOfLinearMoveSystems_II.Pdf")
                 Case 3
-                    OpenMicrosoftWord(strHelpLevelPath_Hil & "\HydraulicsOfLinearMoveSystems_III.Pdf")
+                    OpenPdfDocument(strHelpLevelPath_Hil & "\HydraulicsOfLinearMoveSystems_III.Pdf")
                 Case 4
-                    OpenMicrosoftWord(strHelpLevelPath_Hil & "\AnalysisOfPressureProfilesOfLinearMoveLaterals.Pdf")
+                    OpenPdfDocument(strHelpLevelPath_Hil & "\AnalysisOfPressureProfilesOfLinearMoveLaterals.Pdf")
                 Case 5
-                    OpenMicrosoftWord(strHelpLevelPath_Hil & "\CenterPivotIrrigationManagementHandBook.Pdf")
+                    OpenPdfDocument(strHelpLevelPath_Hil & "\CenterPivotIrrigationManagementHandBook.Pdf")
                 Case 6
-                    OpenMicrosoftWord(strHelpLevelPath_Hil & "\DesignOperationOfSprinklerSystems.Pdf")
+                    OpenPdfDocument(strHelpLevelPath_Hil & "\DesignOperationOfSprinklerSystems.Pdf")
             End Select
             blnViewLiterature_Hil = False
             intLiteratureIndex_Hil = 0
@@ -55,7 +55,7 @@ Public Class HelpDocLiterature
     ''' The reader is started by executable name. If it cannot be found, Process.Start throws to the
     ''' caller.
     ''' </summary>
-    Private Sub OpenMicrosoftWord(file As String)
+    Private Sub OpenPdfDocument(file As String)
         Dim psi As New ProcessStartInfo
         psi.FileName = "AcroRd32.exe"
         ' Quotes keep a path containing spaces as a single argument.

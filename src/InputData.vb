@@ -49,12 +49,12 @@ Public Class InputData
     ''' </summary>
     Const intNumberOfFirstNonDataRows_InpDat As Integer = 3
     ''' <summary>
-    ''' Despite the value 23, this is the highest column index, not a column count.
+    ''' The highest column index of a table row.
     ''' VerCurrNumericDat wants more text while the column index is below 23 and ends the row at 23.
     ''' Every tabular row therefore carries 24 values in columns 0 through 23, and
     ''' dblTabularDataArray needs a second-dimension upper bound of at least 23.
     ''' </summary>
-    Const intNumberOfColumnsInDataTable_InpDat As Integer = 23
+    Const intLastColumnIndexInDataTable_InpDat As Integer = 23
     ''' <summary>
     ''' Holds one past the last line read until intCalcActualNumberOfDatarows replaces it with the
     ''' last line that contains a digit.
@@ -239,7 +239,7 @@ Public Class InputData
 
         While intCharIndex_Bcd <= strCurrentLine_Bcd.Length - 1 AndAlso blnStopBottomRowScan_Bcd = False
 
-            If blnIsDigit(CStr(strCurrentLine_Bcd.Chars(intCharIndex_Bcd))) = True Then
+            If blnIsDigit(strCurrentLine_Bcd.Chars(intCharIndex_Bcd)) = True Then
                 blnStopBottomRowScan_Bcd = True
             End If
             intCharIndex_Bcd += 1
@@ -507,7 +507,7 @@ Public Class InputData
         SetVarIndex()
 
         If intCharIndex_InpDat <= strArrCurrentLine_Scs.Length - 1 AndAlso
-               blnIsDigit(CStr(strArrCurrentLine_Scs.Chars(intCharIndex_InpDat))) = True Then
+               blnIsDigit(strArrCurrentLine_Scs.Chars(intCharIndex_InpDat)) = True Then
 
             blnIsReadFirstDigit_Scs = True
         End If
@@ -521,7 +521,7 @@ Public Class InputData
                    strArrCurrentLine_Scs.Chars(intCharIndex_InpDat) <> "." AndAlso blnIsInpDatError_InpDat = False
 
             intCharIndex_InpDat += 1
-            If intCharIndex_InpDat <= strArrCurrentLine_Scs.Length - 1 AndAlso blnIsDigit(CStr(strArrCurrentLine_Scs.Chars(intCharIndex_InpDat))) = True Then
+            If intCharIndex_InpDat <= strArrCurrentLine_Scs.Length - 1 AndAlso blnIsDigit(strArrCurrentLine_Scs.Chars(intCharIndex_InpDat)) = True Then
                 blnIsReadFirstDigit_Scs = True
             End If
             ' Reaching the end without a digit marks the row as having no number. Error 41 follows
@@ -599,7 +599,7 @@ Public Class InputData
         While intCharIndex_InpDat < strArrCurrLineNumeric_Cdv.Length AndAlso
                    strArrCurrLineNumeric_Cdv.Chars(intCharIndex_InpDat) <> " " AndAlso blnIsInpDatError_InpDat = False
 
-            If blnIsDigit(CStr(strArrCurrLineNumeric_Cdv.Chars(intCharIndex_InpDat))) = True OrElse
+            If blnIsDigit(strArrCurrLineNumeric_Cdv.Chars(intCharIndex_InpDat)) = True OrElse
                 strArrCurrLineNumeric_Cdv.Chars(intCharIndex_InpDat) = "." OrElse
                 strArrCurrLineNumeric_Cdv.Chars(intCharIndex_InpDat) = "-" Then
 
@@ -640,7 +640,7 @@ Public Class InputData
             ' that digit plus the '-' itself. A '-' ahead of every digit is error 52 in the scan
             ' instead. A '-' read after 20 digits and signs are held is neither appended nor
             ' counted.
-            If blnIsDigit(CStr(strArrCurrLineNumeric_Cdv.Chars(intCharIndex_InpDat))) = False AndAlso
+            If blnIsDigit(strArrCurrLineNumeric_Cdv.Chars(intCharIndex_InpDat)) = False AndAlso
                 strArrCurrLineNumeric_Cdv.Chars(intCharIndex_InpDat) <> "." AndAlso
                 strArrCurrLineNumeric_Cdv.Chars(intCharIndex_InpDat) <> " " AndAlso strArrCurrLineNumeric_Cdv.Chars(intCharIndex_InpDat) <> "-" OrElse
                 (blnIsVarInt_InpDat AndAlso intDecimalIndex_Cdv > 0) OrElse
@@ -718,7 +718,7 @@ Public Class InputData
 
             ' A tabular row that runs out after, say, 10 values gives error 3 here.
             If intRowIndex_InpDat > intNumberOfNonTabularDataRows_InpDat + intNumberOfNonDataRows_InpDat AndAlso
-                       intColumnIndex_InpDat < intNumberOfColumnsInDataTable_InpDat Then
+                       intColumnIndex_InpDat < intLastColumnIndexInDataTable_InpDat Then
                 ' Tests if the data entry of a tabular data requiring field data has no entry
                 ' Normally it should have and if blank => reject the input and send back a message to the user re required action
                 Dim blnIsDataReadingDataNowComplete_Vcd As Boolean = True
@@ -732,7 +732,7 @@ Public Class InputData
                 End If
 
             ElseIf (intRowIndex_InpDat > intNumberOfNonTabularDataRows_InpDat + intNumberOfNonDataRows_InpDat AndAlso
-                        intColumnIndex_InpDat = intNumberOfColumnsInDataTable_InpDat) OrElse
+                        intColumnIndex_InpDat = intLastColumnIndexInDataTable_InpDat) OrElse
                         intRowIndex_InpDat <= intNumberOfNonTabularDataRows_InpDat + intNumberOfFirstNonDataRows_InpDat Then
 
                 ' Reached for every non-tabular value and for column 23 of a tabular row. Text
@@ -1015,7 +1015,7 @@ Public Class InputData
             End If
 
             '9 Dec 2019 
-            If intColumnIndex_InpDat >= 15 AndAlso intColumnIndex_InpDat <= intNumberOfColumnsInDataTable_InpDat Then
+            If intColumnIndex_InpDat >= 15 AndAlso intColumnIndex_InpDat <= intLastColumnIndexInDataTable_InpDat Then
                 intInpDatConstColInd_Idct = 6
             End If
 
@@ -1272,10 +1272,10 @@ Public Class InputData
                     End If
                     'Check if velocity input oData exists in Col ind 10 which = "0" i.e not defined state
                     If blnIsErrorMessage_Idst = False AndAlso dblTabularDataArray_Inp_Idst(intVarIndex_InpDat, intColumnIndex_InpDat - 3) > 0.0000000001 Then
-                        ' The code here comes from intNumberOfColumnsInDataTable_InpDat, so this
+                        ' The code here comes from intLastColumnIndexInDataTable_InpDat, so this
                         ' case is reported as error 23. Changing that constant renumbers the error
                         ' as well.
-                        intInpDataErrIndex_InpDat = intNumberOfColumnsInDataTable_InpDat
+                        intInpDataErrIndex_InpDat = intLastColumnIndexInDataTable_InpDat
                         blnIsErrorMessage_Idst = True
                     End If
                 End If
@@ -1373,7 +1373,7 @@ Public Class InputData
             ' If sum of all colind 15 - colind 17 (lhl cof columns = 0) => then loss cof must = 0 as those nodes 
             ' are conveyance nodes only, i.e. no lateral pipe flow - they're straight through conveyance. Then 
             ' all Dig col indes 18 - 21 should =0 !
-            If blnIsErrorMessage_Ilhf = False AndAlso intVarIndex_InpDat > 1 AndAlso intColumnIndex_InpDat = intNumberOfColumnsInDataTable_InpDat AndAlso blnIsLhlCofZeroThruJuncNode_InpDat = True AndAlso
+            If blnIsErrorMessage_Ilhf = False AndAlso intVarIndex_InpDat > 1 AndAlso intColumnIndex_InpDat = intLastColumnIndexInDataTable_InpDat AndAlso blnIsLhlCofZeroThruJuncNode_InpDat = True AndAlso
                dblTabularDataArray_Inp_Ilhf(intVarIndex_InpDat - 1, intColumnIndex_InpDat - 10) > 0.0000000001 Then
                 ' If bln flag = true ... then no lateral flow is occurring in a node that are conveyance
                 ' then = > no cof loss is possible at those nodes !
@@ -1389,7 +1389,7 @@ Public Class InputData
             If dblTabularDataArray_Inp_Ilhf(intVarIndex_InpDat, 13) > 0.0000000001 Then
                 Select Case strSystemConfigOption_InpPub
                     Case "Droptube-Prv-Emitter"
-                        If (18 <= intColumnIndex_InpDat AndAlso intColumnIndex_InpDat <= 21) OrElse intColumnIndex_InpDat = intNumberOfColumnsInDataTable_InpDat Then
+                        If (18 <= intColumnIndex_InpDat AndAlso intColumnIndex_InpDat <= 21) OrElse intColumnIndex_InpDat = intLastColumnIndexInDataTable_InpDat Then
                             If dblTabularDataArray_Inp_Ilhf(intVarIndex_InpDat, intColumnIndex_InpDat) > 0.0000000001 Then
                                 intInpDataErrIndex_InpDat = 31
                                 blnIsErrorMessage_Ilhf = True
@@ -1415,7 +1415,7 @@ Public Class InputData
                                 End If
                         End Select
                     Case "Droptube-Emitter"
-                        If (17 <= intColumnIndex_InpDat AndAlso intColumnIndex_InpDat <= 21) OrElse intColumnIndex_InpDat = intNumberOfColumnsInDataTable_InpDat Then
+                        If (17 <= intColumnIndex_InpDat AndAlso intColumnIndex_InpDat <= 21) OrElse intColumnIndex_InpDat = intLastColumnIndexInDataTable_InpDat Then
                             If dblTabularDataArray_Inp_Ilhf(intVarIndex_InpDat, intColumnIndex_InpDat) > 0.0000000001 Then
                                 intInpDataErrIndex_InpDat = 35
                                 blnIsErrorMessage_Ilhf = True
@@ -1434,7 +1434,7 @@ Public Class InputData
                                 End If
                         End Select
                     Case "Emitter-On-Lateral"
-                        If 16 <= intColumnIndex_InpDat AndAlso intColumnIndex_InpDat <= intNumberOfColumnsInDataTable_InpDat Then
+                        If 16 <= intColumnIndex_InpDat AndAlso intColumnIndex_InpDat <= intLastColumnIndexInDataTable_InpDat Then
                             If dblTabularDataArray_Inp_Ilhf(intVarIndex_InpDat, intColumnIndex_InpDat) > 0.0000000001 Then
                                 intInpDataErrIndex_InpDat = 38
                                 blnIsErrorMessage_Ilhf = True
@@ -1448,7 +1448,7 @@ Public Class InputData
             ElseIf dblTabularDataArray_Inp_Ilhf(intVarIndex_InpDat, 13) <= 0.0000000001 AndAlso blnIsErrorMessage_Ilhf = False Then
                 ' With column 13 at zero, every column from 15 through 23 of the even row must be
                 ' zero (error 40).
-                If 15 <= intColumnIndex_InpDat AndAlso intColumnIndex_InpDat <= intNumberOfColumnsInDataTable_InpDat Then
+                If 15 <= intColumnIndex_InpDat AndAlso intColumnIndex_InpDat <= intLastColumnIndexInDataTable_InpDat Then
                     If dblTabularDataArray_Inp_Ilhf(intVarIndex_InpDat, intColumnIndex_InpDat) > 0.0000000001 Then
                         intInpDataErrIndex_InpDat = 40
                         blnIsErrorMessage_Ilhf = True

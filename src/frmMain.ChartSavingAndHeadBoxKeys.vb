@@ -284,13 +284,13 @@ Partial Public Class frmMain
             chrCurrChartName.Titles.Clear()
             chrCurrChartName.ChartAreas.Clear() ' Clear chart areas so another
             ' one can be drawn
-            Dim cdat As Integer = TabControl1.SelectedIndex
+            Dim intSelectedTab As Integer = TabControl1.SelectedIndex
             ' Unless the selected tab is intMinTab, step back three tabs, so index 7 becomes 4.
             ' The selected index must be at least 2 here, since the setter rejects values below
             ' -1.
-            If cdat <> intMinTab Then
-                cdat = cdat - 3
-                TabControl1.SelectedIndex = cdat
+            If intSelectedTab <> intMinTab Then
+                intSelectedTab = intSelectedTab - 3
+                TabControl1.SelectedIndex = intSelectedTab
             End If
 
             Call ListSystemsProjects()

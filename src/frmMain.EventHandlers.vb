@@ -239,7 +239,7 @@ Partial Public Class frmMain
   End Sub
 
 
-  Private Sub txtSpanLAlt_TextChanged(sender As Object, e As EventArgs) Handles txtSpanAlt.TextChanged
+  Private Sub txtSpanAlt_TextChanged(sender As Object, e As EventArgs) Handles txtSpanAlt.TextChanged
     'Ensure the text box receives focus in order to automatic select
     'all text to be changed inaddition to executing the
     '_Enter event procedure for the control.

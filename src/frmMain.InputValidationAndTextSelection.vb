@@ -256,7 +256,7 @@ Partial Public Class frmMain
         Me.txtNumLinks.ContextMenu = New System.Windows.Forms.ContextMenu()
     End Sub
 
-    Public Sub txtNumNodes_MouseMouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Me.MouseDown, txtNumNodes.MouseDown
+    Public Sub txtNumNodes_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Me.MouseDown, txtNumNodes.MouseDown
         Me.txtNumNodes.ContextMenu = New System.Windows.Forms.ContextMenu()
     End Sub
 
