@@ -5,10 +5,6 @@
 ''' </summary>
 Public Class NonDataRowsInpDataCaptionsEval
 
-
-    Dim blnIsTestFirstNonDataRowsError As Boolean
-
-
     '_______________________________________________________________________________________________________________________
     Public Sub CheckNonDataRowsInDataFile _
                     (strArrCurrentLine_Cif As String, strSystemConfigOption_InpPub As String,

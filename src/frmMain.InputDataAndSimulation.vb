@@ -32,7 +32,7 @@ Partial Public Class frmMain
                     ' which is why the caller restores the backup copy in that case.
                     Dim fl_InputDat_Output As StreamWriter = File.CreateText("InputData_LinLat.Inp")
 
-                    Dim N, nNdTbRw, nClmn As Integer
+                    Dim intLastColumnIndex, nNdTbRw, nClmn As Integer
 
                     Select Case strSystemConfigOption
 
@@ -104,13 +104,13 @@ Partial Public Class frmMain
 
                     fl_InputDat_Output.WriteLine("    ()          ()         ()           (m)        (m)        (m)      (m)     (m)     (mm)        ()        (m)      (mm)      ()     L/s(1/m^b)   ()         ()      ()      ()      ()       ()       ()      ()     ()     () ")
 
-                    ' N = 23 gives 24 columns, 0 to 23, matching the 24 header columns above. VB
+                    ' intLastColumnIndex = 23 gives 24 columns, 0 to 23, matching the 24 header columns above. VB
                     ' array bounds are inclusive, so strTabData holds rows + 1 by 24 entries.
-                    N = 23
-                    Dim strTabData(intNumOfTabDataRows_Eis, 23) As String
+                    intLastColumnIndex = 23
+                    Dim strTabData(intNumOfTabDataRows_Eis, intLastColumnIndex) As String
 
                     For nNdTbRw = 0 To intNumOfTabDataRows_Eis
-                        For nClmn = 0 To N
+                        For nClmn = 0 To intLastColumnIndex
                             Try
                                 dblTabularDataArray(nNdTbRw, nClmn) = CDbl(dgvInputDataTable.Rows(nNdTbRw).Cells(nClmn).Value)
                             Catch ex As Exception
@@ -123,7 +123,7 @@ Partial Public Class frmMain
                                 ' at the following Next statements after the first bad cell. The
                                 ' cleared flag makes the block below skip that cell.
                                 nNdTbRw = intNumOfTabDataRows_Eis
-                                nClmn = N
+                                nClmn = intLastColumnIndex
                             End Try
 
                             If blnTabDataNumFormatValid_Eis Then
@@ -151,7 +151,7 @@ Partial Public Class frmMain
                     ' partial table.
                     If blnTabDataNumFormatValid_Eis Then
                         For nNdTbRw = 0 To intNumOfTabDataRows_Eis
-                            For nClmn = 0 To N
+                            For nClmn = 0 To intLastColumnIndex
                                 fl_InputDat_Output.Write(strTabData(nNdTbRw, nClmn) + "    ")
                             Next
                             fl_InputDat_Output.WriteLine()
@@ -188,7 +188,7 @@ Partial Public Class frmMain
     ''' </summary>
     Sub CreateTemporInputDataFile(ByVal intNumOfTabDataRows_Ctdf As Integer)
 
-        Dim N, nNdTbRw, nClmn As Integer
+        Dim intLastColumnIndex, nNdTbRw, nClmn As Integer
 
         ' Relative path, so the file is written to the current directory.
         Dim fl_InpDataDotDat_Output As StreamWriter = File.CreateText("InputData_LinLat.Dat")
@@ -206,11 +206,11 @@ Partial Public Class frmMain
         fl_InpDataDotDat_Output.WriteLine("   " & intNumberOfLatPipeSegments)
         fl_InpDataDotDat_Output.WriteLine("   " & intNumberOfEmittersOnLat)
 
-        N = 23
-        Dim strTabData(intNumOfTabDataRows_Ctdf, 23) As String
+        intLastColumnIndex = 23
+        Dim strTabData(intNumOfTabDataRows_Ctdf, intLastColumnIndex) As String
 
         For nNdTbRw = 0 To intNumOfTabDataRows_Ctdf
-            For nClmn = 0 To N
+            For nClmn = 0 To intLastColumnIndex
                 ' No Try here. This relies on the click handler calling this method only after the
                 ' same grid cells have passed CDbl in ExtractInputDataFromDgvAndSave, so a bad
                 ' cell would throw out of this method.
@@ -233,7 +233,7 @@ Partial Public Class frmMain
         Next
 
         For nNdTbRw = 0 To intNumOfTabDataRows_Ctdf
-            For nClmn = 0 To N
+            For nClmn = 0 To intLastColumnIndex
                 ' Each row gets the same three leading spaces as the scalar lines.
                 If nClmn = 0 Then
                     fl_InpDataDotDat_Output.Write("   ")
@@ -268,7 +268,7 @@ Partial Public Class frmMain
 
     Private Sub RunSimulation(ByRef blnIsHydrSimRunTimeErr_Rsm As Boolean, ByRef blnIsHydrSimRunTimErrUnknown_Rsm As Boolean)
 
-        Dim nTabPages As Integer
+        Dim intCurrentTab As Integer
 
         UpdateLatHydrProjectConfigFile()
 
@@ -303,11 +303,11 @@ Partial Public Class frmMain
 
                 blnTabControl2Open = True
                 SetEnableAttributesTabPages()
-                nTabPages = TabControl1.SelectedIndex
+                intCurrentTab = TabControl1.SelectedIndex
                 ' Moves to the next tab unless the last tab, intMaxTab, is already selected.
-                If nTabPages <> intMaxTab Then
-                    nTabPages = nTabPages + 1
-                    TabControl1.SelectedIndex = nTabPages
+                If intCurrentTab <> intMaxTab Then
+                    intCurrentTab = intCurrentTab + 1
+                    TabControl1.SelectedIndex = intCurrentTab
                 End If
 
                 ' The output reader is given these counters starting from zero. The display then

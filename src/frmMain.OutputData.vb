@@ -229,7 +229,6 @@ Partial Public Class frmMain
         Dim intColCharCount As Integer = Nothing
         Dim strVal As String = String.Empty
         Dim blnValueFound As Boolean = Nothing
-        Dim intTempVar As Integer = Nothing
 
 
         Do While intColCharCount <= strCurrentLine_Tid.Length - 1
@@ -242,7 +241,6 @@ Partial Public Class frmMain
 
                 blnValueFound = True
                 strVal += strCurrentLine_Tid(intColCharCount)
-                intTempVar = intTempVar + 1
 
             End If
 
@@ -311,10 +309,9 @@ Partial Public Class frmMain
         ' Holds at most 2101 lines. A longer file raises an index exception inside the Try, and
         ' the Catch reports it as a failure to open the file.
         Dim strArrLines(2100) As String
-        Dim strCurrentLine As String = String.Empty
         Dim intLinesAdded As Integer = Nothing
-        Dim intNumTabularDataCol As Integer
-        Dim intTabcateTabDataCoulmnIndex As Integer = Nothing
+        Dim intNumberOfLinesRead As Integer
+        Dim intTabDataColumnIndex As Integer = Nothing
         Dim intMaxColumnIndex As Integer = 19
         Dim intNumNontabularData As Integer = 5
         Dim blnDatRowContainsNumericVal As Boolean = True
@@ -339,32 +336,31 @@ Partial Public Class frmMain
                 Loop
 
                 DataFile.Close()
-                intNumTabularDataCol = intLinesAdded
+                intNumberOfLinesRead = intLinesAdded
                 intLinesAdded = 0
-                Dim HeadDataColumn As New DataGridViewTextBoxColumn()
 
-                Do Until intLinesAdded > intNumTabularDataCol - 1 Or intTabcateTabDataCoulmnIndex > intMaxColumnIndex Or blnDatRowContainsNumericVal = False
+                Do Until intLinesAdded > intNumberOfLinesRead - 1 Or intTabDataColumnIndex > intMaxColumnIndex Or blnDatRowContainsNumericVal = False
 
                     Select Case intLinesAdded
 
-                        Case intNonTabDataStartRow + 1 To intNumTabularDataCol - intNumNontabularData
-                            GetTabularOutputData(strArrLines(intLinesAdded), intLinesAdded, intTabDataRowIndex_Gof, intTabcateTabDataCoulmnIndex, intMaxColumnIndex, dblTabularDataArray_Output_Gof, blnDatRowContainsNumericVal)
+                        Case intNonTabDataStartRow + 1 To intNumberOfLinesRead - intNumNontabularData
+                            GetTabularOutputData(strArrLines(intLinesAdded), intLinesAdded, intTabDataRowIndex_Gof, intTabDataColumnIndex, intMaxColumnIndex, dblTabularDataArray_Output_Gof, blnDatRowContainsNumericVal)
                             intTabDataRowIndex_Gof = intTabDataRowIndex_Gof + 1
                             ' A full row leaves the count at intMaxColumnIndex + 1, which is 20. A
                             ' row of 19 values is also accepted and leaves column 19 as it was in
                             ' the array. Fewer values end the whole read by pushing intLinesAdded
                             ' past the end, so the tail lines, including the PRV counts, are not
                             ' read.
-                            If intTabcateTabDataCoulmnIndex - 1 = intMaxColumnIndex Or intTabcateTabDataCoulmnIndex = intMaxColumnIndex Then
-                                intTabcateTabDataCoulmnIndex = 0
+                            If intTabDataColumnIndex - 1 = intMaxColumnIndex Or intTabDataColumnIndex = intMaxColumnIndex Then
+                                intTabDataColumnIndex = 0
                             Else
                                 MessageBox.Show("   One or more column of the output data file in the project '" & strCurrentProjectName & "' is missing, Row # " & intLinesAdded.ToString, "Output data file", MessageBoxButtons.OK, MessageBoxIcon.Information)
-                                intLinesAdded = intNumTabularDataCol
+                                intLinesAdded = intNumberOfLinesRead
                             End If
 
                         Case 2 To intNonTabDataEndRowElev
 
-                            If intLinesAdded > intNumTabularDataCol - intNumNontabularData Then
+                            If intLinesAdded > intNumberOfLinesRead - intNumNontabularData Then
 
                                 intNonTabDataEndRowElev = intNonTabDataEndRowElev + 1
 
@@ -374,13 +370,13 @@ Partial Public Class frmMain
                             intNonTabDataIndex_Gof = intNonTabDataIndex_Gof + 1
 
 
-                        Case Is > intNumTabularDataCol - intNumNontabularData
+                        Case Is > intNumberOfLinesRead - intNumNontabularData
 
                             ' The first tail line bumps the index once more, so index 12 is never
                             ' filled and the four tail lines map to items 13 to 16. Items 13 and
                             ' 14 match no case in GetNonTabularOutputData and are dropped. The
                             ' last two lines give the active and passive PRV counts.
-                            If intLinesAdded - 1 = intNumTabularDataCol - intNumNontabularData Then
+                            If intLinesAdded - 1 = intNumberOfLinesRead - intNumNontabularData Then
                                 intNonTabDataIndex_Gof = intNonTabDataIndex_Gof + 1
                             End If
 

@@ -538,8 +538,6 @@ Partial Public Class frmMain
 
     Private Sub GetHydrModRunTimErrStatRep(ByRef blnIsRunTimeErr_Ghmre As Boolean)
 
-        ' DIMENSION ARRAY FOR HOLDING RUN-TIME ERROR STATUS REPORT
-        Dim rdgAry_Ghmre(5) As String
         ' CHECK IF FILE EXISTS
         ChDir(strProjectsLevelPath)
         ' The report file sits in the projects folder, not in the project folder. It holds
@@ -552,11 +550,8 @@ Partial Public Class frmMain
             Dim strRunErrReportLine1, strRunErrReportLine2, strRunErrReportLine3 As String
             ' READ LINES (STATUS REPORT)
             strRunErrReportLine1 = reader.ReadLine
-            rdgAry_Ghmre(1) = strRunErrReportLine1
             strRunErrReportLine2 = reader.ReadLine
-            rdgAry_Ghmre(2) = strRunErrReportLine2
             strRunErrReportLine3 = reader.ReadLine
-            rdgAry_Ghmre(3) = strRunErrReportLine3
             ' close FILE
             reader.Close()
             ' delete run status report message after use
@@ -601,11 +596,6 @@ Partial Public Class frmMain
 
     Private Sub SetTextBoxesAndInputDGVToNull()
         ' PURPOSE: SET ALL TEXT BOXES AND INPUT TABULATION DGV TO NULL IN VALUES BEFORE INPUT OF ACTUAL DATA
-        ' RETURN TO INTTABDATAROWINDEX AND INTNONTABDATAINDEX LAST INPUT POSITION
-        Dim intLastTabDatRowIndex As Integer
-        Dim intLastNonTabDatRowIndex As Integer
-        intLastTabDatRowIndex = intTabDataRowIndex - 1
-        intLastNonTabDatRowIndex = intNonTabDataIndex - 1
 
         txtTotalH.Text = Nothing
         txtPrvSetPressure.Text = Nothing
@@ -672,11 +662,11 @@ Partial Public Class frmMain
             If blnIsInpDatErrStatReport = False Then
                 ' After reading, the two indices are counts, so subtracting 1 gives the last
                 ' filled row and the last filled non-tabular index. For example, 12 rows read
-                ' gives rowIndex 11.
-                Dim rowIndex As Integer = intTabDataRowIndex - 1
-                Dim ColIndex As Integer = intNonTabDataIndex - 1
+                ' gives intLastTabDataIndex 11.
+                Dim intLastTabDataIndex As Integer = intTabDataRowIndex - 1
+                Dim intLastNonTabDataIndex As Integer = intNonTabDataIndex - 1
                 ' DISPLAY DATA IN DGV (DATAGRIDVIEW) FROM INPUT-DATA FILE : CALL SUBROUTINE: DISPLAYEDITINPUTDATA
-                DisplayEditInputData(dblTabularDataArray, ColIndex, rowIndex)
+                DisplayEditInputData(dblTabularDataArray, intLastNonTabDataIndex, intLastTabDataIndex)
 
                 ' PUT FOCUS IN THE TOTAL HEAD TEXTBOX
                 txtTotalH.Focus()
