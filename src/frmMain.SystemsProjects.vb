@@ -8,7 +8,6 @@ Partial Public Class frmMain
     ''' Every later ChDir(strExecutablePath) restores the working directory to this value.
     ''' </summary>
     Public strExecutablePath As String = CurDir()
-    Public blnIsOutputFileExists As Boolean = True
     ''' <summary>
     ''' While True, the first listing of projects selects index 0.
     ''' </summary>
@@ -54,7 +53,6 @@ Partial Public Class frmMain
     Public dblMaxValDataHorizontalAxis(2) As Double
     Public dblMaxValDataVerticalAxis(10) As Double
 
-    Public strCurrentString As String = String.Empty
     Public txtPrevDataItemDblCol As String = String.Empty
     Public txtCurrentDataItemDblCol As String = String.Empty
 

@@ -142,8 +142,6 @@ Partial Public Class frmMain
     Private intMaxNumOfPoints_Flv As Integer
 
     Private intNumberOfDecPt As Integer
-    Private strLastCharEntered As String
-    Private strFirstCharEntered As String
     Private intDecPtLoc As Integer
 
     ''' <summary>
