@@ -2,7 +2,7 @@
 ''' Shared state lets the caller read the name and outcome after the dialog closes.
 ''' </summary>
 Public Class frmCreateProjectDlgBox
-    Public Shared strNewProjectName As TextBox
+    Public Shared txtNewProjectName As TextBox
     Public Shared blnIsNewProject As Boolean = True
     Dim blnIsOkBtn As Boolean
 
@@ -13,8 +13,8 @@ Public Class frmCreateProjectDlgBox
     ''' </summary>
     Private Sub btnOK_Click(sender As Object, e As EventArgs) Handles btnOk.Click
         blnIsOkBtn = True
-        strNewProjectName = txtProjectName
-        If Not strNewProjectName.Text = "" Then
+        txtNewProjectName = txtProjectName
+        If Not txtNewProjectName.Text = "" Then
             Me.DialogResult = DialogResult.OK
             blnIsNewProject = True
         Else

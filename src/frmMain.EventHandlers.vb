@@ -1060,7 +1060,7 @@ Partial Public Class frmMain
     If frmCreateProjectDlgBox.blnIsNewProject Then
       ' An empty name makes the tested path the configuration folder itself, so when that folder
       ' exists it is reported as an existing project.
-      strNewProjectName = frmCreateProjectDlgBox.strNewProjectName.Text
+      strNewProjectName = frmCreateProjectDlgBox.txtNewProjectName.Text
       ' Check to ensure a project folder with the same name as the specified project name does not exists
       ' in the current configuration folder
       Try

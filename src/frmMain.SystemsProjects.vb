@@ -193,7 +193,7 @@ Partial Public Class frmMain
         If frmCreateProjectDlgBox.blnIsNewProject = True Then
 
             ' ASSIGN STRNEWPROJECTNAME TEXTBOX ITEMS TO THE NEWPROJECTNAME VARIABLE
-            strLocNewProjName = frmCreateProjectDlgBox.strNewProjectName.Text
+            strLocNewProjName = frmCreateProjectDlgBox.txtNewProjectName.Text
             ' ChDir is used as an existence probe. Success means a project folder with this
             ' name already exists in the current configuration. It relies on
             ' strSystemConfigLevelPath having been set by ListSystemsProjects.
@@ -223,7 +223,7 @@ Partial Public Class frmMain
                         dlgSpecLinMovSpanNumber.ShowDialog()
                         If frmSpecLinMovSpanNumberDlgBox.blnIsNewProject_Span = True Then
                             Try
-                                strNumberOfSpansOnLateral = frmSpecLinMovSpanNumberDlgBox.strNumberOfSpansOnLat.Text
+                                strNumberOfSpansOnLateral = frmSpecLinMovSpanNumberDlgBox.txtEnteredNumberOfSpans.Text
                                 If strNumberOfSpansOnLateral <> "" Then
                                     ' CONDITION CONTINUES:
                                     '   CONVERT NUMBER OF SPANS ON LATERAL TO AN INTEGER NUMBER

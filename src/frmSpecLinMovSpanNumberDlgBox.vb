@@ -1,14 +1,14 @@
 Public Class frmSpecLinMovSpanNumberDlgBox
-    Public Shared strNumberOfSpansOnLat As TextBox
+    Public Shared txtEnteredNumberOfSpans As TextBox
     Dim blnIsOkBtn As Boolean
     Public Shared blnIsNewProject_Span As Boolean = True
 
     Private Sub btnOk_Click(sender As Object, e As EventArgs) Handles btnOk.Click
 
         blnIsOkBtn = True
-        strNumberOfSpansOnLat = Me.txtNumberOfSpanOnLat
+        txtEnteredNumberOfSpans = Me.txtNumberOfSpanOnLat
 
-        If strNumberOfSpansOnLat.Text <> "" Then
+        If txtEnteredNumberOfSpans.Text <> "" Then
             ' Assigning DialogResult closes the modal dialog, so an empty box keeps it open.
             Me.DialogResult = Windows.Forms.DialogResult.OK
             blnIsNewProject_Span = True
