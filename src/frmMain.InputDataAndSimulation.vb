@@ -104,8 +104,9 @@ Partial Public Class frmMain
 
                     fl_InputDat_Output.WriteLine("    ()          ()         ()           (m)        (m)        (m)      (m)     (m)     (mm)        ()        (m)      (mm)      ()     L/s(1/m^b)   ()         ()      ()      ()      ()       ()       ()      ()     ()     () ")
 
-                    ' intLastColumnIndex = 23 gives 24 columns, 0 to 23, matching the 24 header columns above. VB
-                    ' array bounds are inclusive, so strTabData holds rows + 1 by 24 entries.
+                    ' The last column index 23 gives 24 columns, 0 to 23, matching the 24 header
+                    ' columns above. VB array bounds are inclusive, so strTabData holds rows + 1 by
+                    ' 24 entries.
                     intLastColumnIndex = 23
                     Dim strTabData(intNumOfTabDataRows_Eis, intLastColumnIndex) As String
 
